@@ -3,47 +3,47 @@ Partial Class FRMMGBARC
 
     Private components As System.ComponentModel.IContainer
 
-    Public WithEvents grBarc As SOLNONEXGrid
-    Public WithEvents grvBarc As SOLNONEXGridView
-    Public WithEvents SolnonexBarManager1 As SOLNONEXBarManager
+    Public WithEvents grBarc As NTSGrid
+    Public WithEvents grvBarc As NTSGridView
+    Public WithEvents SolnonexBarManager1 As NTSBarManager
     Public WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
     Public WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
     Public WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
     Public WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
-    Public WithEvents tlbMain As SOLNONEXBar
-    Public WithEvents tlbNuovo As SOLNONEXBarButtonItem
-    Public WithEvents tlbSalva As SOLNONEXBarButtonItem
-    Public WithEvents tlbCancella As SOLNONEXBarButtonItem
-    Public WithEvents tlbRipristina As SOLNONEXBarButtonItem
-    Public WithEvents tlbZoom As SOLNONEXBarButtonItem
-    Public WithEvents tlbGuida As SOLNONEXBarButtonItem
-    Public WithEvents tlbEsci As SOLNONEXBarButtonItem
-    Public WithEvents codditt As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_code As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_unmis As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_quant As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_orins As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_datagg As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_oragg As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_codart As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_datins As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_tipo As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_tagl As SytaVan.SOLNONEXGridColumn
-    Public WithEvents bc_fase As SOLNONEXGridColumn
-    Public WithEvents xx_fase As SOLNONEXGridColumn
-    Public WithEvents tlbStrumenti As SOLNONEXBarSubItem
-    Public WithEvents tlbGeneraEAN8 As SOLNONEXBarButtonItem
-    Public WithEvents tlbControllaEAN8 As SOLNONEXBarButtonItem
-    Public WithEvents tlbControllaEAN13 As SOLNONEXBarButtonItem
-    Public WithEvents tlbGeneraEAN8t As SOLNONEXBarButtonItem
-    Public WithEvents tlbGeneraEAN13t As SOLNONEXBarButtonItem
-    Public WithEvents tlbGeneraEAN13p As SOLNONEXBarButtonItem
-    Public WithEvents tlbGeneraEAN13v As SOLNONEXBarButtonItem
-    Public WithEvents tlbImpostaStampante As SOLNONEXBarButtonItem
-    Public WithEvents tlbStampa As SOLNONEXBarButtonItem
-    Public WithEvents tlbStampaVideo As SOLNONEXBarButtonItem
-    Public WithEvents tlbGiftCard As SOLNONEXBarButtonItem
-    Public WithEvents tlbGeneraEAN13 As SOLNONEXBarButtonItem
+    Public WithEvents tlbMain As NTSBar
+    Public WithEvents tlbNuovo As NTSBarButtonItem
+    Public WithEvents tlbSalva As NTSBarButtonItem
+    Public WithEvents tlbCancella As NTSBarButtonItem
+    Public WithEvents tlbRipristina As NTSBarButtonItem
+    Public WithEvents tlbZoom As NTSBarButtonItem
+    Public WithEvents tlbGuida As NTSBarButtonItem
+    Public WithEvents tlbEsci As NTSBarButtonItem
+    Public WithEvents codditt As SytaVan.NTSGridColumn
+    Public WithEvents bc_code As SytaVan.NTSGridColumn
+    Public WithEvents bc_unmis As SytaVan.NTSGridColumn
+    Public WithEvents bc_quant As SytaVan.NTSGridColumn
+    Public WithEvents bc_orins As SytaVan.NTSGridColumn
+    Public WithEvents bc_datagg As SytaVan.NTSGridColumn
+    Public WithEvents bc_oragg As SytaVan.NTSGridColumn
+    Public WithEvents bc_codart As SytaVan.NTSGridColumn
+    Public WithEvents bc_datins As SytaVan.NTSGridColumn
+    Public WithEvents bc_tipo As SytaVan.NTSGridColumn
+    Public WithEvents bc_tagl As SytaVan.NTSGridColumn
+    Public WithEvents bc_fase As NTSGridColumn
+    Public WithEvents xx_fase As NTSGridColumn
+    Public WithEvents tlbStrumenti As NTSBarSubItem
+    Public WithEvents tlbGeneraEAN8 As NTSBarButtonItem
+    Public WithEvents tlbControllaEAN8 As NTSBarButtonItem
+    Public WithEvents tlbControllaEAN13 As NTSBarButtonItem
+    Public WithEvents tlbGeneraEAN8t As NTSBarButtonItem
+    Public WithEvents tlbGeneraEAN13t As NTSBarButtonItem
+    Public WithEvents tlbGeneraEAN13p As NTSBarButtonItem
+    Public WithEvents tlbGeneraEAN13v As NTSBarButtonItem
+    Public WithEvents tlbImpostaStampante As NTSBarButtonItem
+    Public WithEvents tlbStampa As NTSBarButtonItem
+    Public WithEvents tlbStampaVideo As NTSBarButtonItem
+    Public WithEvents tlbGiftCard As NTSBarButtonItem
+    Public WithEvents tlbGeneraEAN13 As NTSBarButtonItem
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -56,43 +56,43 @@ Partial Class FRMMGBARC
     Public Overridable Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMMGBARC))
-        Me.grBarc = New SytaVan.SOLNONEXGrid
-        Me.grvBarc = New SytaVan.SOLNONEXGridView
-        Me.codditt = New SytaVan.SOLNONEXGridColumn
-        Me.bc_code = New SytaVan.SOLNONEXGridColumn
-        Me.bc_unmis = New SytaVan.SOLNONEXGridColumn
-        Me.bc_quant = New SytaVan.SOLNONEXGridColumn
-        Me.bc_datins = New SytaVan.SOLNONEXGridColumn
-        Me.bc_orins = New SytaVan.SOLNONEXGridColumn
-        Me.bc_datagg = New SytaVan.SOLNONEXGridColumn
-        Me.bc_oragg = New SytaVan.SOLNONEXGridColumn
-        Me.bc_codart = New SytaVan.SOLNONEXGridColumn
-        Me.bc_tipo = New SytaVan.SOLNONEXGridColumn
-        Me.bc_tagl = New SytaVan.SOLNONEXGridColumn
-        Me.bc_fase = New SytaVan.SOLNONEXGridColumn
-        Me.xx_fase = New SytaVan.SOLNONEXGridColumn
-        Me.SolnonexBarManager1 = New SytaVan.SOLNONEXBarManager
-        Me.tlbMain = New SytaVan.SOLNONEXBar
-        Me.tlbNuovo = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbSalva = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbRipristina = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbCancella = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbZoom = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbStrumenti = New SytaVan.SOLNONEXBarSubItem
-        Me.tlbGeneraEAN8 = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGeneraEAN13 = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbControllaEAN8 = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbControllaEAN13 = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGeneraEAN8t = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGeneraEAN13t = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGeneraEAN13p = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGeneraEAN13v = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGiftCard = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbImpostaStampante = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbStampa = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbStampaVideo = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbGuida = New SytaVan.SOLNONEXBarButtonItem
-        Me.tlbEsci = New SytaVan.SOLNONEXBarButtonItem
+        Me.grBarc = New SytaVan.NTSGrid
+        Me.grvBarc = New SytaVan.NTSGridView
+        Me.codditt = New SytaVan.NTSGridColumn
+        Me.bc_code = New SytaVan.NTSGridColumn
+        Me.bc_unmis = New SytaVan.NTSGridColumn
+        Me.bc_quant = New SytaVan.NTSGridColumn
+        Me.bc_datins = New SytaVan.NTSGridColumn
+        Me.bc_orins = New SytaVan.NTSGridColumn
+        Me.bc_datagg = New SytaVan.NTSGridColumn
+        Me.bc_oragg = New SytaVan.NTSGridColumn
+        Me.bc_codart = New SytaVan.NTSGridColumn
+        Me.bc_tipo = New SytaVan.NTSGridColumn
+        Me.bc_tagl = New SytaVan.NTSGridColumn
+        Me.bc_fase = New SytaVan.NTSGridColumn
+        Me.xx_fase = New SytaVan.NTSGridColumn
+        Me.SolnonexBarManager1 = New SytaVan.NTSBarManager
+        Me.tlbMain = New SytaVan.NTSBar
+        Me.tlbNuovo = New SytaVan.NTSBarButtonItem
+        Me.tlbSalva = New SytaVan.NTSBarButtonItem
+        Me.tlbRipristina = New SytaVan.NTSBarButtonItem
+        Me.tlbCancella = New SytaVan.NTSBarButtonItem
+        Me.tlbZoom = New SytaVan.NTSBarButtonItem
+        Me.tlbStrumenti = New SytaVan.NTSBarSubItem
+        Me.tlbGeneraEAN8 = New SytaVan.NTSBarButtonItem
+        Me.tlbGeneraEAN13 = New SytaVan.NTSBarButtonItem
+        Me.tlbControllaEAN8 = New SytaVan.NTSBarButtonItem
+        Me.tlbControllaEAN13 = New SytaVan.NTSBarButtonItem
+        Me.tlbGeneraEAN8t = New SytaVan.NTSBarButtonItem
+        Me.tlbGeneraEAN13t = New SytaVan.NTSBarButtonItem
+        Me.tlbGeneraEAN13p = New SytaVan.NTSBarButtonItem
+        Me.tlbGeneraEAN13v = New SytaVan.NTSBarButtonItem
+        Me.tlbGiftCard = New SytaVan.NTSBarButtonItem
+        Me.tlbImpostaStampante = New SytaVan.NTSBarButtonItem
+        Me.tlbStampa = New SytaVan.NTSBarButtonItem
+        Me.tlbStampaVideo = New SytaVan.NTSBarButtonItem
+        Me.tlbGuida = New SytaVan.NTSBarButtonItem
+        Me.tlbEsci = New SytaVan.NTSBarButtonItem
         Me.barDockControlTop = New DevExpress.XtraBars.BarDockControl
         Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl
         Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl
@@ -138,10 +138,10 @@ Partial Class FRMMGBARC
         Me.grvBarc.GroupFooterShowMode = DevExpress.XtraGrid.Views.Grid.GroupFooterShowMode.Hidden
         Me.grvBarc.MinRowHeight = 14
         Me.grvBarc.Name = "grvBarc"
-        Me.grvBarc.SOLNONEXAllowDelete = True
-        Me.grvBarc.SOLNONEXAllowInsert = True
-        Me.grvBarc.SOLNONEXAllowUpdate = True
-        Me.grvBarc.SOLNONEXMenuContext = Nothing
+        Me.grvBarc.NTSAllowDelete = True
+        Me.grvBarc.NTSAllowInsert = True
+        Me.grvBarc.NTSAllowUpdate = True
+        Me.grvBarc.NTSMenuContext = Nothing
         Me.grvBarc.OptionsCustomization.AllowRowSizing = True
         Me.grvBarc.OptionsFilter.AllowFilterEditor = False
         Me.grvBarc.OptionsNavigation.EnterMoveNextColumn = True
@@ -164,10 +164,10 @@ Partial Class FRMMGBARC
         Me.codditt.FieldName = "codditt"
         Me.codditt.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.codditt.Name = "codditt"
-        Me.codditt.SOLNONEXRepositoryComboBox = Nothing
-        Me.codditt.SOLNONEXRepositoryItemCheck = Nothing
-        Me.codditt.SOLNONEXRepositoryItemMemo = Nothing
-        Me.codditt.SOLNONEXRepositoryItemText = Nothing
+        Me.codditt.NTSRepositoryComboBox = Nothing
+        Me.codditt.NTSRepositoryItemCheck = Nothing
+        Me.codditt.NTSRepositoryItemMemo = Nothing
+        Me.codditt.NTSRepositoryItemText = Nothing
         Me.codditt.OptionsColumn.AllowEdit = False
         Me.codditt.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.codditt.OptionsColumn.ReadOnly = True
@@ -183,10 +183,10 @@ Partial Class FRMMGBARC
         Me.bc_code.FieldName = "bc_code"
         Me.bc_code.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_code.Name = "bc_code"
-        Me.bc_code.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_code.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_code.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_code.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_code.NTSRepositoryComboBox = Nothing
+        Me.bc_code.NTSRepositoryItemCheck = Nothing
+        Me.bc_code.NTSRepositoryItemMemo = Nothing
+        Me.bc_code.NTSRepositoryItemText = Nothing
         Me.bc_code.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_code.OptionsFilter.AllowFilter = False
         Me.bc_code.Visible = True
@@ -202,10 +202,10 @@ Partial Class FRMMGBARC
         Me.bc_unmis.FieldName = "bc_unmis"
         Me.bc_unmis.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_unmis.Name = "bc_unmis"
-        Me.bc_unmis.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_unmis.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_unmis.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_unmis.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_unmis.NTSRepositoryComboBox = Nothing
+        Me.bc_unmis.NTSRepositoryItemCheck = Nothing
+        Me.bc_unmis.NTSRepositoryItemMemo = Nothing
+        Me.bc_unmis.NTSRepositoryItemText = Nothing
         Me.bc_unmis.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_unmis.OptionsFilter.AllowFilter = False
         Me.bc_unmis.Visible = True
@@ -221,10 +221,10 @@ Partial Class FRMMGBARC
         Me.bc_quant.FieldName = "bc_quant"
         Me.bc_quant.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_quant.Name = "bc_quant"
-        Me.bc_quant.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_quant.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_quant.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_quant.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_quant.NTSRepositoryComboBox = Nothing
+        Me.bc_quant.NTSRepositoryItemCheck = Nothing
+        Me.bc_quant.NTSRepositoryItemMemo = Nothing
+        Me.bc_quant.NTSRepositoryItemText = Nothing
         Me.bc_quant.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_quant.OptionsFilter.AllowFilter = False
         Me.bc_quant.Visible = True
@@ -240,10 +240,10 @@ Partial Class FRMMGBARC
         Me.bc_datins.FieldName = "bc_datins"
         Me.bc_datins.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_datins.Name = "bc_datins"
-        Me.bc_datins.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_datins.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_datins.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_datins.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_datins.NTSRepositoryComboBox = Nothing
+        Me.bc_datins.NTSRepositoryItemCheck = Nothing
+        Me.bc_datins.NTSRepositoryItemMemo = Nothing
+        Me.bc_datins.NTSRepositoryItemText = Nothing
         Me.bc_datins.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_datins.OptionsFilter.AllowFilter = False
         Me.bc_datins.Visible = True
@@ -259,10 +259,10 @@ Partial Class FRMMGBARC
         Me.bc_orins.FieldName = "bc_orins"
         Me.bc_orins.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_orins.Name = "bc_orins"
-        Me.bc_orins.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_orins.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_orins.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_orins.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_orins.NTSRepositoryComboBox = Nothing
+        Me.bc_orins.NTSRepositoryItemCheck = Nothing
+        Me.bc_orins.NTSRepositoryItemMemo = Nothing
+        Me.bc_orins.NTSRepositoryItemText = Nothing
         Me.bc_orins.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_orins.OptionsFilter.AllowFilter = False
         '
@@ -276,10 +276,10 @@ Partial Class FRMMGBARC
         Me.bc_datagg.FieldName = "bc_datagg"
         Me.bc_datagg.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_datagg.Name = "bc_datagg"
-        Me.bc_datagg.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_datagg.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_datagg.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_datagg.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_datagg.NTSRepositoryComboBox = Nothing
+        Me.bc_datagg.NTSRepositoryItemCheck = Nothing
+        Me.bc_datagg.NTSRepositoryItemMemo = Nothing
+        Me.bc_datagg.NTSRepositoryItemText = Nothing
         Me.bc_datagg.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_datagg.OptionsFilter.AllowFilter = False
         '
@@ -293,10 +293,10 @@ Partial Class FRMMGBARC
         Me.bc_oragg.FieldName = "bc_oragg"
         Me.bc_oragg.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_oragg.Name = "bc_oragg"
-        Me.bc_oragg.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_oragg.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_oragg.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_oragg.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_oragg.NTSRepositoryComboBox = Nothing
+        Me.bc_oragg.NTSRepositoryItemCheck = Nothing
+        Me.bc_oragg.NTSRepositoryItemMemo = Nothing
+        Me.bc_oragg.NTSRepositoryItemText = Nothing
         Me.bc_oragg.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_oragg.OptionsFilter.AllowFilter = False
         '
@@ -310,10 +310,10 @@ Partial Class FRMMGBARC
         Me.bc_codart.FieldName = "bc_codart"
         Me.bc_codart.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_codart.Name = "bc_codart"
-        Me.bc_codart.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_codart.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_codart.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_codart.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_codart.NTSRepositoryComboBox = Nothing
+        Me.bc_codart.NTSRepositoryItemCheck = Nothing
+        Me.bc_codart.NTSRepositoryItemMemo = Nothing
+        Me.bc_codart.NTSRepositoryItemText = Nothing
         Me.bc_codart.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_codart.OptionsFilter.AllowFilter = False
         '
@@ -327,10 +327,10 @@ Partial Class FRMMGBARC
         Me.bc_tipo.FieldName = "bc_tipo"
         Me.bc_tipo.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_tipo.Name = "bc_tipo"
-        Me.bc_tipo.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_tipo.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_tipo.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_tipo.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_tipo.NTSRepositoryComboBox = Nothing
+        Me.bc_tipo.NTSRepositoryItemCheck = Nothing
+        Me.bc_tipo.NTSRepositoryItemMemo = Nothing
+        Me.bc_tipo.NTSRepositoryItemText = Nothing
         Me.bc_tipo.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_tipo.OptionsFilter.AllowFilter = False
         Me.bc_tipo.Visible = True
@@ -346,10 +346,10 @@ Partial Class FRMMGBARC
         Me.bc_tagl.FieldName = "bc_tagl"
         Me.bc_tagl.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_tagl.Name = "bc_tagl"
-        Me.bc_tagl.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_tagl.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_tagl.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_tagl.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_tagl.NTSRepositoryComboBox = Nothing
+        Me.bc_tagl.NTSRepositoryItemCheck = Nothing
+        Me.bc_tagl.NTSRepositoryItemMemo = Nothing
+        Me.bc_tagl.NTSRepositoryItemText = Nothing
         Me.bc_tagl.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_tagl.OptionsFilter.AllowFilter = False
         Me.bc_tagl.Visible = True
@@ -365,10 +365,10 @@ Partial Class FRMMGBARC
         Me.bc_fase.FieldName = "bc_fase"
         Me.bc_fase.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.bc_fase.Name = "bc_fase"
-        Me.bc_fase.SOLNONEXRepositoryComboBox = Nothing
-        Me.bc_fase.SOLNONEXRepositoryItemCheck = Nothing
-        Me.bc_fase.SOLNONEXRepositoryItemMemo = Nothing
-        Me.bc_fase.SOLNONEXRepositoryItemText = Nothing
+        Me.bc_fase.NTSRepositoryComboBox = Nothing
+        Me.bc_fase.NTSRepositoryItemCheck = Nothing
+        Me.bc_fase.NTSRepositoryItemMemo = Nothing
+        Me.bc_fase.NTSRepositoryItemText = Nothing
         Me.bc_fase.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.bc_fase.OptionsFilter.AllowFilter = False
         Me.bc_fase.Visible = True
@@ -384,10 +384,10 @@ Partial Class FRMMGBARC
         Me.xx_fase.FieldName = "xx_fase"
         Me.xx_fase.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.xx_fase.Name = "xx_fase"
-        Me.xx_fase.SOLNONEXRepositoryComboBox = Nothing
-        Me.xx_fase.SOLNONEXRepositoryItemCheck = Nothing
-        Me.xx_fase.SOLNONEXRepositoryItemMemo = Nothing
-        Me.xx_fase.SOLNONEXRepositoryItemText = Nothing
+        Me.xx_fase.NTSRepositoryComboBox = Nothing
+        Me.xx_fase.NTSRepositoryItemCheck = Nothing
+        Me.xx_fase.NTSRepositoryItemMemo = Nothing
+        Me.xx_fase.NTSRepositoryItemText = Nothing
         Me.xx_fase.OptionsColumn.AllowEdit = False
         Me.xx_fase.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.xx_fase.OptionsColumn.ReadOnly = True
@@ -596,7 +596,7 @@ Partial Class FRMMGBARC
         Me.Controls.Add(Me.barDockControlTop)
         Me.HelpContext = ""
         Me.Name = "FRMMGBARC"
-        Me.SOLNONEXLastControlFocussed = Me.grBarc
+        Me.NTSLastControlFocussed = Me.grBarc
         Me.Text = "CODICI A BARRE"
         CType(Me.grBarc, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grvBarc, System.ComponentModel.ISupportInitialize).EndInit()

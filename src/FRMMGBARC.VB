@@ -42,7 +42,7 @@ Partial Public Class FRMMGBARC
         'CREAZIONE ENTITY SE STANDARD
         Dim strErrore As String = ""
         Dim oEntity As Object = Nothing
-        If Not SOLNONEXIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", oEntity, strErrore, False, "", "") Then
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", oEntity, strErrore, False, "", "") Then
             oApp.MsgBoxErr(oApp.Tr(Me, 128550728307822408, "ERRORE in fase di creazione Entity:" & vbNewLine & strErrore))
             Return False
         End If
@@ -84,7 +84,7 @@ Partial Public Class FRMMGBARC
             Catch ex As Exception
             End Try
 
-            Me.tlbMain.SOLNONEXSetToolTip()
+            Me.tlbMain.NTSSetToolTip()
 
             oCleArmd.dttBc_tagl.Columns.Add("cod", GetType(String))
             oCleArmd.dttBc_tagl.Columns.Add("val", GetType(String))
@@ -119,23 +119,23 @@ Partial Public Class FRMMGBARC
                 dttTagl.AcceptChanges()
             End If
 
-            Me.grvBarc.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128828969839942259, "Codici a barre"))
-            Me.codditt.SOLNONEXSetParamSTR(oMenu, oApp.Tr(Me, 128828969856036215, "Cod. ditta"), 12, False)
-            Me.bc_code.SOLNONEXSetParamSTR(oMenu, oApp.Tr(Me, 128828969870567651, "Barcode"), 255, False)
-            Me.bc_unmis.SOLNONEXSetParamCMB(oMenu, oApp.Tr(Me, 128828969887286615, "Conf."), dttUm, "tb_codumis", "tb_codumis")
-            Me.bc_quant.SOLNONEXSetParamNUM(oMenu, oApp.Tr(Me, 128828969902911815, "Quantità"), "#,##0.000", 15)
-            Me.bc_datins.SOLNONEXSetParamDATA(oMenu, oApp.Tr(Me, 128828969921818307, "Data ins."), False)
-            Me.bc_orins.SOLNONEXSetParamNUM(oMenu, oApp.Tr(Me, 128828969934787223, "Ora Inserimento"), "0", 9, 0, 999999999)
-            Me.bc_datagg.SOLNONEXSetParamDATA(oMenu, oApp.Tr(Me, 128828969950256171, "Data Aggiornamento"), False)
-            Me.bc_oragg.SOLNONEXSetParamNUM(oMenu, oApp.Tr(Me, 128828969973850223, "Ora Aggiornamento"), "0", 9, 0, 999999999)
-            Me.bc_codart.SOLNONEXSetParamSTR(oMenu, oApp.Tr(Me, 128828969988225407, "Codice Articolo"), CodartMaxLen, False)
-            Me.bc_tipo.SOLNONEXSetParamCMB(oMenu, oApp.Tr(Me, 128828970004319363, "Tipo"), dttTipi, "val", "cod")
-            Me.bc_tagl.SOLNONEXSetParamCMB(oMenu, oApp.Tr(Me, 128828970020257067, "Taglia"), dttTagl, "val", "cod")
-            Me.bc_fase.SOLNONEXSetParamNUMTabe(oMenu, oApp.Tr(Me, 128828970069945203, "Fase"), 2)
-            Me.xx_fase.SOLNONEXSetParamSTR(oMenu, oApp.Tr(Me, 128828970087445427, "Descr. fase"), 0, True)
+            Me.grvBarc.NTSSetParam(oMenu, oApp.Tr(Me, 128828969839942259, "Codici a barre"))
+            Me.codditt.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128828969856036215, "Cod. ditta"), 12, False)
+            Me.bc_code.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128828969870567651, "Barcode"), 255, False)
+            Me.bc_unmis.NTSSetParamCMB(oMenu, oApp.Tr(Me, 128828969887286615, "Conf."), dttUm, "tb_codumis", "tb_codumis")
+            Me.bc_quant.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128828969902911815, "Quantità"), "#,##0.000", 15)
+            Me.bc_datins.NTSSetParamDATA(oMenu, oApp.Tr(Me, 128828969921818307, "Data ins."), False)
+            Me.bc_orins.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128828969934787223, "Ora Inserimento"), "0", 9, 0, 999999999)
+            Me.bc_datagg.NTSSetParamDATA(oMenu, oApp.Tr(Me, 128828969950256171, "Data Aggiornamento"), False)
+            Me.bc_oragg.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128828969973850223, "Ora Aggiornamento"), "0", 9, 0, 999999999)
+            Me.bc_codart.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128828969988225407, "Codice Articolo"), CodartMaxLen, False)
+            Me.bc_tipo.NTSSetParamCMB(oMenu, oApp.Tr(Me, 128828970004319363, "Tipo"), dttTipi, "val", "cod")
+            Me.bc_tagl.NTSSetParamCMB(oMenu, oApp.Tr(Me, 128828970020257067, "Taglia"), dttTagl, "val", "cod")
+            Me.bc_fase.NTSSetParamNUMTabe(oMenu, oApp.Tr(Me, 128828970069945203, "Fase"), 2)
+            Me.xx_fase.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128828970087445427, "Descr. fase"), 0, True)
 
-            bc_code.SOLNONEXSetRichiesto()
-            SOLNONEXScriptExec("InitControls", Me, Nothing)
+            bc_code.NTSSetRichiesto()
+            NTSScriptExec("InitControls", Me, Nothing)
         Catch Ex As Exception
             Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
@@ -254,7 +254,7 @@ Partial Public Class FRMMGBARC
     Public Overridable Function Salva() As Boolean
         Try
             Me.ValidaLastControl()
-            Dim dlgRes As DialogResult = Me.grvBarc.SOLNONEXSalvaRigaCorrente(Me.dcBarc, oCleArmd.BarcRecordIsChanged, False)
+            Dim dlgRes As DialogResult = Me.grvBarc.NTSSalvaRigaCorrente(Me.dcBarc, oCleArmd.BarcRecordIsChanged, False)
             Select Case dlgRes
                 Case DialogResult.Cancel
                     Return False
@@ -302,7 +302,7 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbNuovo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbNuovo.ItemClick
         Try
-            Me.grvBarc.SOLNONEXNuovo("")
+            Me.grvBarc.NTSNuovo("")
         Catch ex As Exception
             Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
@@ -318,7 +318,7 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbCancella_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbCancella.ItemClick
         Try
-            If Not Me.grvBarc.SOLNONEXDeleteRigaCorrente(Me.dcBarc, True, Nothing) Then Exit Sub
+            If Not Me.grvBarc.NTSDeleteRigaCorrente(Me.dcBarc, True, Nothing) Then Exit Sub
             oCleArmd.BarcSalva(True)
         Catch ex As Exception
             Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
@@ -327,9 +327,9 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbRipristina_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRipristina.ItemClick
         Try
-            If Not Me.grvBarc.SOLNONEXRipristinaRigaCorrenteBefore(Me.dcBarc, True) Then Exit Sub
+            If Not Me.grvBarc.NTSRipristinaRigaCorrenteBefore(Me.dcBarc, True) Then Exit Sub
             oCleArmd.BarcRipristina(dcBarc.Position, dcBarc.Filter)
-            Me.grvBarc.SOLNONEXRipristinaRigaCorrenteAfter()
+            Me.grvBarc.NTSRipristinaRigaCorrenteAfter()
         Catch ex As Exception
             Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
@@ -337,20 +337,20 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbZoom_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbZoom.ItemClick
         Try
-            Dim ccActive As Control = Me.SOLNONEXFindControlForZoom
+            Dim ccActive As Control = Me.NTSFindControlForZoom
             If ccActive Is Nothing Then Exit Sub
             Dim oParams As New CLE__PATB
-            If ccActive.GetType().ToString().IndexOf("SOLNONEXGrid") > -1 Then
+            If ccActive.GetType().ToString().IndexOf("NTSGrid") > -1 Then
                 'bisogna valorizzare il formcode
-                Me.SetFastZoom(NTSCStr(CType(CType(ccActive, SOLNONEXGrid).DefaultView, SOLNONEXGridView).EditingValue), oParams)
+                Me.SetFastZoom(NTSCStr(CType(CType(ccActive, NTSGrid).DefaultView, NTSGridView).EditingValue), oParams)
                 If Me.grBarc.Focused And grvBarc.FocusedColumn.Name.ToLower = "bc_fase" Then
-                    If Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then Exit Sub
-                    If Trim(NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_codart"))) = "" Then
+                    If Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then Exit Sub
+                    If Trim(NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_codart"))) = "" Then
                         oApp.MsgBoxInfo(oApp.Tr(Me, 128576495701956559, "Indicare l'articolo prima di inserire la fase."))
                         Exit Sub
                     End If
-                    Me.SetFastZoom(NTSCStr(CType(CType(ccActive, SOLNONEXGrid).DefaultView, SOLNONEXGridView).EditingValue), oParams)
-                    oParams.strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_codart"))
+                    Me.SetFastZoom(NTSCStr(CType(CType(ccActive, NTSGrid).DefaultView, NTSGridView).EditingValue), oParams)
+                    oParams.strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_codart"))
                     NTSZOOM.strIn = NTSCStr(DirectCast(grvBarc, DevExpress.XtraGrid.Views.Grid.GridView).EditingValue)
                     NTSZOOM.ZoomStrIn("ZOOMARTFASI", DittaCorrente, oParams)
                     If NTSZOOM.strIn <> NTSCStr(DirectCast(grvBarc, DevExpress.XtraGrid.Views.Grid.GridView).EditingValue) Then
@@ -358,9 +358,9 @@ Partial Public Class FRMMGBARC
                     End If
                     Exit Sub
                 End If
-                Me.SOLNONEXCallStandardZoom()
+                Me.NTSCallStandardZoom()
             Else
-                Me.SOLNONEXCallStandardZoom()
+                Me.NTSCallStandardZoom()
             End If
         Catch Ex As Exception
             Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
@@ -371,9 +371,9 @@ Partial Public Class FRMMGBARC
         Try
             Dim strCodice As String
             Dim strTipo As String
-            If Not Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then
-                strCodice = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_code"))
-                strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_tipo"))
+            If Not Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then
+                strCodice = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_code"))
+                strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_tipo"))
             Else
                 strCodice = ""
                 strTipo = "E"
@@ -394,9 +394,9 @@ Partial Public Class FRMMGBARC
         Try
             Dim strCodice As String
             Dim strTipo As String
-            If Not Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then
-                strCodice = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_code"))
-                strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_tipo"))
+            If Not Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then
+                strCodice = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_code"))
+                strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_tipo"))
             Else
                 strCodice = ""
                 strTipo = "E"
@@ -415,11 +415,11 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbControllaEAN8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbControllaEAN8.ItemClick
         Try
-            If Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then Exit Sub
+            If Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then Exit Sub
             Dim strCodice As String
             Dim strTipo As String
-            strCodice = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_code"))
-            strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_tipo"))
+            strCodice = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_code"))
+            strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_tipo"))
             If oCleArmd.ControllaEAN(strCodice, strTipo, EAN8) Then
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_code") = strCodice
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_tipo") = strTipo
@@ -431,11 +431,11 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub tlbControllaEAN13_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbControllaEAN13.ItemClick
         Try
-            If Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then Exit Sub
+            If Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then Exit Sub
             Dim strCodice As String
             Dim strTipo As String
-            strCodice = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_code"))
-            strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_tipo"))
+            strCodice = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_code"))
+            strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_tipo"))
             If oCleArmd.ControllaEAN(strCodice, strTipo, EAN13) Then
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_code") = strCodice
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_tipo") = strTipo
@@ -524,7 +524,7 @@ Partial Public Class FRMMGBARC
         End If
     End Sub
 
-    Public Overridable Sub grvBarc_SOLNONEXBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvBarc.SOLNONEXBeforeRowUpdate
+    Public Overridable Sub grvBarc_NTSBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvBarc.NTSBeforeRowUpdate
         Try
             If Not Salva() Then e.Allow = False
         Catch ex As Exception
@@ -532,12 +532,12 @@ Partial Public Class FRMMGBARC
         End Try
     End Sub
 
-    Public Overridable Sub grvBarc_SOLNONEXFocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvBarc.SOLNONEXFocusedRowChanged
+    Public Overridable Sub grvBarc_NTSFocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvBarc.NTSFocusedRowChanged
         Dim drvTest As DataRow = Nothing
         Try
             If oCleArmd Is Nothing Then Exit Sub
             AbilitaCellaMatricola()
-            drvTest = Me.grvBarc.SOLNONEXGetCurrentDataRow
+            drvTest = Me.grvBarc.NTSGetCurrentDataRow
             If drvTest Is Nothing Then
                 bc_code.Enabled = True
             Else
@@ -550,7 +550,7 @@ Partial Public Class FRMMGBARC
         End Try
     End Sub
 
-    Public Overridable Sub grvBarc_SOLNONEXFocusedColumnChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvBarc.SOLNONEXFocusedColumnChanged
+    Public Overridable Sub grvBarc_NTSFocusedColumnChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvBarc.NTSFocusedColumnChanged
         Try
             Me.AbilitaCellaMatricola()
         Catch ex As Exception
@@ -578,7 +578,7 @@ Partial Public Class FRMMGBARC
                             bInAbilitaCellaEnter = True
                             grvBarc.ShowEditorByMouse()
                             If Not Me.grvBarc.ActiveEditor Is Nothing Then
-                                SOLNONEXSendKeys.Send(0, "{Down}")
+                                NTSSendKeys.Send(0, "{Down}")
                             End If
                         End If
                     End If
@@ -615,16 +615,16 @@ Partial Public Class FRMMGBARC
         Dim strCodice As String = ""
         Dim strTipo As String = ""
         Try
-            If Not Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then
-                If Me.grvBarc.SOLNONEXGetCurrentDataRow.RowState = DataRowState.Unchanged Then
+            If Not Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then
+                If Me.grvBarc.NTSGetCurrentDataRow.RowState = DataRowState.Unchanged Then
                     Exit Sub
                 End If
-                strCodice = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_code"))
-                strTipo = NTSCStr(Me.grvBarc.SOLNONEXGetCurrentDataRow.Item("bc_tipo"))
+                strCodice = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_code"))
+                strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_tipo"))
             End If
 
             If Me.oCleArmd.GeneraEAN13Variabili(strCodice, strTipo, nTipo) Then
-                If Not Me.grvBarc.SOLNONEXGetCurrentDataRow Is Nothing Then
+                If Not Me.grvBarc.NTSGetCurrentDataRow Is Nothing Then
                     If dsBarc.Tables("BARCODE").Rows(dsBarc.Tables("BARCODE").Rows.Count - 1).RowState = DataRowState.Unchanged Then
                         dsBarc.Tables("BARCODE").Rows.Add(dsBarc.Tables("BARCODE").NewRow)
                     End If

@@ -30,7 +30,7 @@ Partial Public Class FRMMGLOTC
         Dim strError As String = "", obj1 As Object = Nothing
 
         'Instanzio Entity
-        If Not SOLNONEXIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", obj1, strError, False, "", "") Then
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", obj1, strError, False, "", "") Then
             ' oCleArmd stays Nothing on this path, so nothing after Init may use it.
             oApp.MsgBoxErr(oApp.Tr(Me, 128550728307822408, "ERRORE in fase di creazione Entity:" & vbCrLf & strError))
             Return False

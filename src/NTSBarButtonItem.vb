@@ -1,0 +1,11 @@
+''' <summary>A toolbar button whose image can come from a file.</summary>
+Public Class NTSBarButtonItem
+    Inherits DevExpress.XtraBars.BarButtonItem
+
+    ''' <summary>The image file of the button; a file that can't be read throws.</summary>
+    Public WriteOnly Property GlyphPath As String
+        Set(value As String)
+            Glyph = Image.FromFile(value)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,4 @@
+''' <summary>The grid.</summary>
+Public Class NTSGrid
+    Inherits DevExpress.XtraGrid.GridControl
+End Class
