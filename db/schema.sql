@@ -74,6 +74,25 @@ CREATE TABLE tabtagl (
     tb_dest22 varchar(10) NOT NULL DEFAULT '', tb_dest23 varchar(10) NOT NULL DEFAULT '', tb_dest24 varchar(10) NOT NULL DEFAULT ''
 );
 
+-- Production phases of an article (FRMMGFASI; the phase decode and zoom of the other screens)
+CREATE TABLE artfasi (
+    codditt     varchar(12)  NOT NULL,
+    af_codart   varchar(50)  NOT NULL,
+    af_fase     integer      NOT NULL,
+    af_descr    varchar(40)  NOT NULL DEFAULT '',
+    af_codlavo  integer      NOT NULL DEFAULT 0,
+    af_ultagg   timestamp,
+    af_opnome   varchar(20)  NOT NULL DEFAULT '',
+    af_livmindb integer      NOT NULL DEFAULT 0,
+    af_rrfence  integer      NOT NULL DEFAULT 0,
+    af_fcorrlt  numeric(10,5) NOT NULL DEFAULT 0,
+    af_makebuy  varchar(1)   NOT NULL DEFAULT 'M',
+    af_codtcdc  integer      NOT NULL DEFAULT 0,
+    af_coddica  varchar(20)  NOT NULL DEFAULT '',
+    af_coddicv  varchar(20)  NOT NULL DEFAULT '',
+    PRIMARY KEY (codditt, af_codart, af_fase)
+);
+
 -- ==== Arma (FRMMGARMA) ====
 
 -- ==== Fasi (FRMMGFASI) ====
