@@ -97,8 +97,18 @@ Public Module CLN__STD
         Next
     End Function
 
+    Private dcRipristino As New Dictionary(Of DataTable, BindingSource)
+
+    ''' <summary>A row put back as loaded shows again in the controls bound to it.</summary>
+    Private Sub RigaRipristinata(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        If e.Action = DataRowAction.Rollback Then dcRipristino(CType(sender, DataTable)).ResetBindings(False)
+    End Sub
+
     ''' <summary>Binds each control whose NTSDbField is "table.column" to that column of the source.</summary>
     Public Sub NTSFormAddDataBinding(ByVal dcSource As BindingSource, ByVal oForm As Control)
+        Dim dv As DataView = TryCast(dcSource.List, DataView)
+        If dv IsNot Nothing AndAlso Not dcRipristino.ContainsKey(dv.Table) Then AddHandler dv.Table.RowChanged, AddressOf RigaRipristinata
+        If dv IsNot Nothing Then dcRipristino(dv.Table) = dcSource
         For Each c As Control In Controlli(oForm)
             Dim strField As String = ""
             If TypeOf c Is INTSDbControl Then strField = CType(c, INTSDbControl).NTSDbField

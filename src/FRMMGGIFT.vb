@@ -259,11 +259,12 @@ Partial Public Class FRMMGGIFT
                     If dttGift.Rows.Count = 1 AndAlso dttGift.Rows(0).RowState = DataRowState.Added Then unbind = True : NTSFormClearDataBinding(Me)
                     '
                     oCleArmd.GiftRipristina(dcGift.Position, dcGift.Filter)
+                    If unbind Then unbind = False : NTSFormAddDataBinding(dcGift, Me)
                     '
             End Select
         Catch ex As System.Exception
-            ' Binding was cleared for a single newly added row. It is restored here only when the
-            ' restore throws.
+            ' Binding was cleared for a single newly added row. It is restored after the restore,
+            ' or here when the restore throws.
             If unbind Then NTSFormAddDataBinding(dcGift, Me)
             CLN__STD.GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile, True)
         End Try

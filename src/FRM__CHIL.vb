@@ -34,13 +34,11 @@ Public Class FRM__CHIL
         RaiseEvent ActivatedFirst(Me, e)
     End Sub
 
-    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-        MyBase.OnKeyDown(e)
-        If e.KeyCode = Keys.F1 AndAlso Not e.Handled Then
-            e.Handled = True
-            ApriGuida()
-        End If
-    End Sub
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData <> Keys.F1 Then Return MyBase.ProcessCmdKey(msg, keyData)
+        ApriGuida()
+        Return True
+    End Function
 
     ''' <summary>Opens the form's help page, from the help folder.</summary>
     Public Overridable Sub ApriGuida()

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("SytaVan"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+ac9f5ad4b06f4fbb1f9b3630e01c6f25238d9346"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+f40980578f5091dd03863bdd609d3c52b59aa2de"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("SytaVan"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("SytaVan"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")> 
