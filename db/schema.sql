@@ -94,6 +94,31 @@ CREATE TABLE artfasi (
 );
 
 -- ==== Arma (FRMMGARMA) ====
+-- An article's data per warehouse (and phase)
+CREATE TABLE artmaga (
+    codditt     varchar(12)  NOT NULL,
+    am_codart   varchar(50)  NOT NULL,
+    am_codmaga  integer      NOT NULL,
+    am_fase     integer      NOT NULL DEFAULT 0,
+    am_ubicaz   varchar(18)  NOT NULL DEFAULT '',
+    am_scomin   numeric(18,3) NOT NULL DEFAULT 0,
+    am_scomax   numeric(18,3) NOT NULL DEFAULT 0,
+    am_minord   numeric(18,3) NOT NULL DEFAULT 0,
+    am_polriord varchar(1)   NOT NULL DEFAULT 'F',
+    am_ultagg   timestamp,
+    am_opnome   varchar(20)  NOT NULL DEFAULT '',
+    am_sublotto numeric(18,3) NOT NULL DEFAULT 0,
+    am_maxlotto numeric(18,3) NOT NULL DEFAULT 0,
+    am_perragg  varchar(1)   NOT NULL DEFAULT 'G',
+    am_ggragg   integer      NOT NULL DEFAULT 0,
+    am_ubicpr   varchar(18)  NOT NULL DEFAULT '',
+    am_ubicri   varchar(18)  NOT NULL DEFAULT '',
+    am_ubicst   varchar(18)  NOT NULL DEFAULT '',
+    am_ubicus   varchar(18)  NOT NULL DEFAULT '',
+    am_indrot   numeric(18,2) NOT NULL DEFAULT 0,
+    am_scominpk numeric(18,2) NOT NULL DEFAULT 0,
+    PRIMARY KEY (codditt, am_codart, am_codmaga, am_fase)
+);
 
 -- ==== Fasi (FRMMGFASI) ====
 

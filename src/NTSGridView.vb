@@ -54,12 +54,7 @@ Public Class NTSGridView
     ''' <summary>Adds a row at the bottom and moves to it (to the named column, when given).</summary>
     Public Sub NTSNuovo(Optional ByVal strColonna As String = "")
         If Not NTSAllowInsert OrElse Binding Is Nothing Then Return
-        CloseEditor()
-        Binding.EndEdit()
-        Binding.AddNew()
-        Binding.EndEdit()
-        FocusRow(Binding.Position)
-        If strColonna <> "" Then FocusedColumn = Columns(strColonna)
+        FocusNewItemRow(If(strColonna = "", Nothing, Columns(strColonna)))
     End Sub
 
     ''' <summary>

@@ -212,7 +212,7 @@ Namespace DevExpress.XtraBars
         Public Property Text As String
         Public ReadOnly Property OptionsBar As New BarOptions
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
-        Public ReadOnly Property ToolStrip As New ToolStrip
+        Public ReadOnly Property ToolStrip As New ToolStrip With {.LayoutStyle = ToolStripLayoutStyle.Flow}
 
         Friend Sub Build()
             ToolStrip.Items.Clear()

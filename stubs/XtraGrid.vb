@@ -276,6 +276,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _prevRow As Integer = Integer.MinValue
         Private _prevCol As GridColumn
         Private _building As Boolean
+        Private _newItem As Boolean
 
         Public Property ActiveFilterEnabled As Boolean
         Public Property CustomizationFormBounds As Rectangle
@@ -349,44 +350,50 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        ''' <summary>Builds the grid's columns from the visible view columns, in VisibleIndex order.</summary>
+        ''' <summary>
+        ''' Gives each view column its grid column (a list of values for a column that has one) and
+        ''' brings caption, format, visibility, editing and order up to date.
+        ''' </summary>
         Public Sub RefreshColumns()
             If _grid Is Nothing OrElse _building Then Return
             _building = True
             Try
                 Dim g As DataGridView = _grid.Grid
-                Dim cur As String = If(g.CurrentCell Is Nothing, Nothing, g.Columns(g.CurrentCell.ColumnIndex).Name)
-                g.Columns.Clear()
-                For Each c As GridColumn In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
-                    Dim dc As DataGridViewColumn
-                    If c.ComboSource IsNot Nothing Then
-                        Dim cb As New DataGridViewComboBoxColumn
-                        cb.DataSource = c.ComboSource
-                        cb.DisplayMember = c.ComboDisplayMember
-                        cb.ValueMember = c.ComboValueMember
-                        cb.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
-                        dc = cb
-                    Else
-                        Dim tb As New DataGridViewTextBoxColumn
-                        If c.MaxLength > 0 Then tb.MaxInputLength = c.MaxLength
-                        dc = tb
+                For Each c As GridColumn In Columns
+                    Dim dc As DataGridViewColumn = If(g.Columns.Contains(c.Name), g.Columns(c.Name), Nothing)
+                    If dc IsNot Nothing AndAlso (c.ComboSource IsNot Nothing) <> (TypeOf dc Is DataGridViewComboBoxColumn) Then
+                        g.Columns.Remove(dc)
+                        dc = Nothing
                     End If
-                    dc.Name = c.Name
-                    dc.DataPropertyName = c.FieldName
+                    If dc Is Nothing Then
+                        If c.ComboSource IsNot Nothing Then
+                            Dim cb As New DataGridViewComboBoxColumn
+                            cb.DataSource = c.ComboSource
+                            cb.DisplayMember = c.ComboDisplayMember
+                            cb.ValueMember = c.ComboValueMember
+                            cb.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
+                            dc = cb
+                        Else
+                            dc = New DataGridViewTextBoxColumn
+                        End If
+                        dc.Name = c.Name
+                        dc.DataPropertyName = c.FieldName
+                        dc.SortMode = DataGridViewColumnSortMode.NotSortable
+                        g.Columns.Add(dc)
+                    End If
+                    If c.MaxLength > 0 AndAlso TypeOf dc Is DataGridViewTextBoxColumn Then CType(dc, DataGridViewTextBoxColumn).MaxInputLength = c.MaxLength
                     dc.HeaderText = c.Caption
                     dc.ReadOnly = Not (_enabled AndAlso c.CanEdit)
                     dc.DefaultCellStyle.Format = c.DisplayFormat
-                    dc.SortMode = DataGridViewColumnSortMode.NotSortable
-                    g.Columns.Add(dc)
+                    dc.Visible = c.Visible
+                Next
+                Dim n As Integer = 0
+                For Each c As GridColumn In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
+                    g.Columns(c.Name).DisplayIndex = n
+                    n += 1
                 Next
                 g.AllowUserToAddRows = _enabled AndAlso AllowNewItemRow
                 g.AllowUserToDeleteRows = False
-                If cur IsNot Nothing AndAlso g.Columns.Contains(cur) AndAlso g.CurrentCell IsNot Nothing Then
-                    Try
-                        g.CurrentCell = g.Rows(g.CurrentCell.RowIndex).Cells(cur)
-                    Catch
-                    End Try
-                End If
             Finally
                 _building = False
             End Try
@@ -396,7 +403,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Get
                 If _grid Is Nothing Then Return -1
                 Dim g As DataGridView = _grid.Grid
-                If g.CurrentCell IsNot Nothing AndAlso g.CurrentCell.RowIndex = g.NewRowIndex AndAlso g.NewRowIndex >= 0 Then Return GridControl.NewItemRowHandle
+                If _newItem Then Return GridControl.NewItemRowHandle
                 If Binding IsNot Nothing Then Return Binding.Position
                 Return If(g.CurrentCell Is Nothing, -1, g.CurrentCell.RowIndex)
             End Get
@@ -404,11 +411,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Property FocusedColumn As GridColumn
             Get
-                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return If(_prevCol, Columns.FirstOrDefault(Function(c) c.Visible))
+                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing OrElse _newItem Then Return If(_prevCol, Columns.FirstOrDefault(Function(c) c.Visible))
                 Return Columns(_grid.Grid.Columns(_grid.Grid.CurrentCell.ColumnIndex).Name)
             End Get
             Set(value As GridColumn)
                 If _grid Is Nothing OrElse value Is Nothing OrElse Not _grid.Grid.Columns.Contains(value.Name) Then Return
+                If _newItem Then
+                    _prevCol = value
+                    Return
+                End If
                 Dim g As DataGridView = _grid.Grid
                 Dim r As Integer = If(g.CurrentCell Is Nothing, 0, g.CurrentCell.RowIndex)
                 If r < g.Rows.Count Then g.CurrentCell = g.Rows(r).Cells(value.Name)
@@ -436,7 +447,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>The value in the focused cell, as it stands in its editor.</summary>
         Public ReadOnly Property EditingValue As Object
             Get
-                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return Nothing
+                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing OrElse _newItem Then Return Nothing
                 Dim cell As DataGridViewCell = _grid.Grid.CurrentCell
                 If _grid.Grid.IsCurrentCellInEditMode Then Return cell.EditedFormattedValue
                 Return cell.Value
@@ -464,15 +475,52 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid.Grid.IsCurrentCellInEditMode Then _grid.Grid.EndEdit()
         End Sub
 
+        ''' <summary>Writes the cell of the focused row; on the new-item row, the row is added first.</summary>
         Public Sub SetFocusedRowCellValue(ByVal column As GridColumn, ByVal value As Object)
             CloseEditor()
             Dim bs As BindingSource = Binding
             If bs Is Nothing Then Return
-            If FocusedRowHandle = GridControl.NewItemRowHandle OrElse bs.Current Is Nothing Then bs.AddNew()
-            Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
+            Dim bNew As Boolean = _newItem OrElse bs.Current Is Nothing
+            Dim drv As DataRowView = TryCast(If(bNew, bs.AddNew(), bs.Current), DataRowView)
             If drv Is Nothing Then Return
             drv(column.FieldName) = If(value, DBNull.Value)
+            If bNew Then
+                Dim b As Boolean = _building
+                _building = True
+                Try
+                    drv.EndEdit()
+                    bs.Position = bs.IndexOf(drv)
+                    _newItem = False
+                    MoveCurrentCell(bs.Position)
+                    _prevRow = bs.Position
+                Finally
+                    _building = b
+                End Try
+            End If
             _grid.Grid.InvalidateRow(Math.Max(0, bs.Position))
+        End Sub
+
+        ''' <summary>Moves the focus to the new-item row at the bottom (to the column, when given).</summary>
+        Public Sub FocusNewItemRow(Optional ByVal column As GridColumn = Nothing)
+            If _grid Is Nothing Then Return
+            CloseEditor()
+            If Binding IsNot Nothing Then Binding.EndEdit()
+            _newItem = True
+            If column IsNot Nothing Then _prevCol = column
+            RaiseFocusEvents()
+        End Sub
+
+        Private Sub MoveCurrentCell(ByVal position As Integer)
+            Dim g As DataGridView = _grid.Grid
+            If position < 0 OrElse position >= g.Rows.Count Then Return
+            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex)
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                g.CurrentCell = g.Rows(position).Cells(col)
+            Finally
+                _building = b
+            End Try
         End Sub
 
         ''' <summary>Moves the focus to the row at the position of the bound rows.</summary>
@@ -481,13 +529,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g As DataGridView = _grid.Grid
             If position < 0 OrElse position >= g.Rows.Count Then Return
             Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, g.CurrentCell.ColumnIndex)
-            If col < 0 Then Return
-            g.CurrentCell = g.Rows(position).Cells(col)
+            If col < 0 OrElse (position <> FocusedRowHandle AndAlso Not LasciaRiga()) Then Return
+            _newItem = False
+            MoveCurrentCell(position)
             RaiseFocusEvents()
         End Sub
 
         Private Sub Grid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If Not _building Then RaiseFocusEvents()
+            If _building Then Return
+            Dim g As DataGridView = _grid.Grid
+            _newItem = g.CurrentCell IsNot Nothing AndAlso g.CurrentCell.RowIndex = g.NewRowIndex
+            RaiseFocusEvents()
         End Sub
 
         Protected Sub RaiseFocusEvents()
@@ -497,8 +549,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _prevRow = row
                 OnFocusedRowChanged(New FocusedRowChangedEventArgs(prev, row))
             End If
-            Dim col As GridColumn = Nothing
-            If _grid IsNot Nothing AndAlso _grid.Grid.CurrentCell IsNot Nothing Then col = FocusedColumn
+            Dim col As GridColumn = FocusedColumn
             If col IsNot Nothing AndAlso col IsNot _prevCol Then
                 Dim prevc As GridColumn = _prevCol
                 _prevCol = col
@@ -523,11 +574,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Private Sub Grid_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If _building OrElse Not IsFocusedRowChanged() Then Return
+            If Not _building AndAlso Not LasciaRiga() Then e.Cancel = True
+        End Sub
+
+        ''' <summary>Before the focused row is left: a changed row raises BeforeLeaveRow, which may keep it.</summary>
+        Private Function LasciaRiga() As Boolean
+            If Not IsFocusedRowChanged() Then Return True
             Dim a As New RowAllowEventArgs(FocusedRowHandle, True)
             OnBeforeLeaveRow(a)
-            If Not a.Allow Then e.Cancel = True
-        End Sub
+            Return a.Allow
+        End Function
 
         Protected Overridable Sub OnBeforeLeaveRow(ByVal e As RowAllowEventArgs)
             RaiseEvent BeforeLeaveRow(Me, e)
