@@ -102,3 +102,38 @@ CREATE TABLE artfasi (
 -- ==== Hlap, Depr, Lotc (FRMMGHLAP, FRMMGDEPR, FRMMGLOTC) ====
 
 -- ==== Hlat (FRMMGHLAT, FRMMGHLAT_F) ====
+-- Total stock progressives of an article and phase (all warehouses). Ordered and committed are
+-- kept in total (apx_ordin, apx_impeg) and for open orders (apx_ordinap, apx_impegap); the loads
+-- (suppliers, production, miscellaneous) give the average cost with the initial stock.
+CREATE TABLE artprox (
+    codditt      varchar(12)   NOT NULL,
+    apx_codart   varchar(50)   NOT NULL,
+    apx_fase     integer       NOT NULL DEFAULT 0,
+    apx_esist    numeric(18,3) NOT NULL DEFAULT 0,
+    apx_prenot   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vprenot  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_ordin    numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vordin   numeric(18,2) NOT NULL DEFAULT 0,
+    apx_ordinap  numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vordinap numeric(18,2) NOT NULL DEFAULT 0,
+    apx_impeg    numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vimpeg   numeric(18,2) NOT NULL DEFAULT 0,
+    apx_impegap  numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vimpegap numeric(18,2) NOT NULL DEFAULT 0,
+    apx_giaini   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vgiaini  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_qtalif   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vqtalif  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_carfor   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vcarfor  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_carpro   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vcarpro  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_carvar   numeric(18,3) NOT NULL DEFAULT 0,
+    apx_vcarvar  numeric(18,2) NOT NULL DEFAULT 0,
+    apx_ultpre   numeric(18,6) NOT NULL DEFAULT 0,
+    apx_ultcos   numeric(18,6) NOT NULL DEFAULT 0,
+    apx_peucos   numeric(18,6) NOT NULL DEFAULT 0,
+    apx_dtulsca  timestamp,
+    apx_dtulcar  timestamp,
+    PRIMARY KEY (codditt, apx_codart, apx_fase)
+);

@@ -105,6 +105,12 @@ Public Module CLN__STD
             If strField = "" OrElse strField.IndexOf("."c) < 0 Then Continue For
             CType(c, INTSDbControl).NTSBind(dcSource, strField.Substring(strField.IndexOf("."c) + 1))
         Next
+        ' Mono's bindings do not show a row put back by RejectChanges again: they are refreshed then.
+        Dim dtt As DataTable = TryCast(TryCast(dcSource.List, DataView)?.Table, DataTable)
+        If dtt IsNot Nothing AndAlso Not dtt.ExtendedProperties.Contains("NTSRipristina") Then
+            dtt.ExtendedProperties("NTSRipristina") = True
+            AddHandler dtt.RowChanged, Sub(s, e) If e.Action = DataRowAction.Rollback Then dcSource.ResetBindings(False)
+        End If
     End Sub
 
     Public Sub NTSFormClearDataBinding(ByVal oForm As Control)

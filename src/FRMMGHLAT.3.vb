@@ -303,6 +303,7 @@ Partial Public Class FRMMGHLAT
                         NTSFormClearDataBinding(Me)
                     End If
                     oCleArmd.HlatRipristina(Me.dcHlat.Position, Me.dcHlat.Filter)
+                    If bClear Then NTSFormAddDataBinding(Me.dcHlat, Me)
             End Select
 
         Catch ex As Exception

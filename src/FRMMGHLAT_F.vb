@@ -213,6 +213,15 @@ Partial Public Class FRMMGHLAT_F
             dcHlat.ResetBindings(False)
             dcHlat.MoveFirst()
 
+            ' This screen has no fields for the executive and open parts, so the totals are summed
+            ' from the row.
+            With dsHlat.Tables("ARTPROX").Rows(dcHlat.Position)
+                edXx_impegtot.Text = (NTSCDec(!xx_impeg) + NTSCDec(!xx_impegap)).ToString
+                edXx_vimpegtot.Text = (NTSCDec(!xx_vimpeg) + NTSCDec(!xx_vimpegap)).ToString
+                edXx_ordintot.Text = (NTSCDec(!xx_ordin) + NTSCDec(!xx_ordinap)).ToString
+                edXx_vordintot.Text = (NTSCDec(!xx_vordin) + NTSCDec(!xx_vordinap)).ToString
+            End With
+
             ' These totals are shown only and cannot be edited.
             edApx_esist.Enabled = False
             edApx_giaini.Enabled = False
@@ -291,6 +300,7 @@ Partial Public Class FRMMGHLAT_F
                         NTSFormClearDataBinding(Me)
                     End If
                     oCleArmd.HlatRipristina(dcHlat.Position, dcHlat.Filter)
+                    If blnControlCollapsed Then NTSFormAddDataBinding(dcHlat, Me)
             End Select
         Catch ex As Exception
             If blnControlCollapsed Then NTSFormAddDataBinding(dcHlat, Me)

@@ -9,6 +9,8 @@ Public Class NTSTextBox
     Public Property NTSFormat As String = ""
 
     Public Sub NTSBind(ByVal dcSource As BindingSource, ByVal strColumn As String) Implements INTSDbControl.NTSBind
-        DataBindings.Add("Text", dcSource, strColumn, True, DataSourceUpdateMode.OnValidation, "", NTSFormat)
+        Dim b As Binding = DataBindings.Add("Text", dcSource, strColumn, True, DataSourceUpdateMode.OnValidation, "", NTSFormat)
+        ' Mono does not turn an emptied field into a null (a date would become 01/01/0001).
+        AddHandler b.Parse, Sub(s, e) If TypeOf e.Value Is String AndAlso CStr(e.Value).Trim = "" Then e.Value = DBNull.Value
     End Sub
 End Class
