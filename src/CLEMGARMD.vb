@@ -19,6 +19,23 @@ Partial Public Class CLEMGARMD
         ThrowRemoteEvent(New NTSEventArgs(NTSEventArgs.TipoErrore, oApp.Tr(Me, 0, strMessaggio)))
     End Sub
 
+    ''' <summary>
+    ''' A new or deleted row, or a loaded one with a stored value other than the loaded one (a form
+    ''' writes every bound field back, which marks the row modified even when nothing changed).
+    ''' </summary>
+    Protected Function TabellaCambiata(ByVal dtt As DataTable) As Boolean
+        If dtt Is Nothing Then Return False
+        For Each dr As DataRow In dtt.Rows
+            If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Deleted Then Return True
+            If dr.RowState <> DataRowState.Modified Then Continue For
+            For Each dc As DataColumn In dtt.Columns
+                If dc.ColumnName.StartsWith("xx_") Then Continue For
+                If Not dr(dc, DataRowVersion.Original).Equals(dr(dc, DataRowVersion.Current)) Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
     ''' <summary>Puts the row at the position of the filtered rows back as it was loaded; True when it was a new row.</summary>
     Protected Function RipristinaRiga(ByVal dtt As DataTable, ByVal nPosition As Integer, ByVal strFilter As String) As Boolean
         Dim dv As New DataView(dtt, If(strFilter, ""), "", DataViewRowState.CurrentRows)
@@ -57,7 +74,7 @@ Partial Public Class CLEMGARMD
     End Sub
 
     Public Function GiftRecordIsChanged() As Boolean
-        Return dttGift IsNot Nothing AndAlso dttGift.GetChanges() IsNot Nothing
+        Return TabellaCambiata(dttGift)
     End Function
 
     Public Function GiftSalva(ByVal bDelete As Boolean) As Boolean
