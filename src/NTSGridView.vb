@@ -44,11 +44,9 @@ Public Class NTSGridView
         End Set
     End Property
 
+    ''' <summary>The focused row: Nothing on the new-item row until it has a value.</summary>
     Public Function NTSGetCurrentDataRow() As DataRow
-        Dim bs As BindingSource = Binding
-        If bs Is Nothing OrElse bs.Position < 0 OrElse FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle Then Return Nothing
-        Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
-        Return If(drv Is Nothing, Nothing, drv.Row)
+        Return GetFocusedDataRow()
     End Function
 
     ''' <summary>Adds a row at the bottom and moves to it (to the named column, when given).</summary>

@@ -276,7 +276,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _prevRow As Integer = Integer.MinValue
         Private _prevCol As GridColumn
         Private _building As Boolean
-        Private _newItem As Boolean
+        Private _nuova As DataRowView
+        Private _nuovaIniziata As Boolean
 
         Public Property ActiveFilterEnabled As Boolean
         Public Property CustomizationFormBounds As Rectangle
@@ -330,6 +331,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _grid = grid
             AddHandler grid.Grid.CurrentCellChanged, AddressOf Grid_CurrentCellChanged
             AddHandler grid.Grid.RowValidating, AddressOf Grid_RowValidating
+            AddHandler grid.Grid.CellBeginEdit, AddressOf Grid_CellBeginEdit
             AddHandler grid.Grid.DataError, Sub(s, e) e.ThrowException = False
             RefreshColumns()
         End Sub
@@ -382,52 +384,57 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         g.Columns.Add(dc)
                     End If
                     If c.MaxLength > 0 AndAlso TypeOf dc Is DataGridViewTextBoxColumn Then CType(dc, DataGridViewTextBoxColumn).MaxInputLength = c.MaxLength
-                    dc.HeaderText = c.Caption
-                    dc.ReadOnly = Not (_enabled AndAlso c.CanEdit)
-                    dc.DefaultCellStyle.Format = c.DisplayFormat
-                    dc.Visible = c.Visible
+                    If dc.HeaderText <> c.Caption Then dc.HeaderText = c.Caption
+                    If dc.ReadOnly = (_enabled AndAlso c.CanEdit) Then dc.ReadOnly = Not dc.ReadOnly
+                    If dc.DefaultCellStyle.Format <> c.DisplayFormat Then dc.DefaultCellStyle.Format = c.DisplayFormat
+                    If dc.Visible <> c.Visible Then dc.Visible = c.Visible
                 Next
                 Dim n As Integer = 0
                 For Each c As GridColumn In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
-                    g.Columns(c.Name).DisplayIndex = n
+                    If g.Columns(c.Name).DisplayIndex <> n Then g.Columns(c.Name).DisplayIndex = n
                     n += 1
                 Next
-                g.AllowUserToAddRows = _enabled AndAlso AllowNewItemRow
+                g.AllowUserToAddRows = False
                 g.AllowUserToDeleteRows = False
             Finally
                 _building = False
             End Try
         End Sub
 
+        ''' <summary>The new-item row: a row added at the bottom and not yet written to the rows.</summary>
+        Private ReadOnly Property NuovaRiga As DataRowView
+            Get
+                If _nuova IsNot Nothing AndAlso Not _nuova.IsNew Then _nuova = Nothing
+                Return _nuova
+            End Get
+        End Property
+
         Public ReadOnly Property FocusedRowHandle As Integer
             Get
                 If _grid Is Nothing Then Return -1
-                Dim g As DataGridView = _grid.Grid
-                If _newItem Then Return GridControl.NewItemRowHandle
-                If Binding IsNot Nothing Then Return Binding.Position
-                Return If(g.CurrentCell Is Nothing, -1, g.CurrentCell.RowIndex)
+                Dim bs As BindingSource = Binding
+                If bs Is Nothing Then Return If(_grid.Grid.CurrentCell Is Nothing, -1, _grid.Grid.CurrentCell.RowIndex)
+                If NuovaRiga IsNot Nothing AndAlso bs.Current Is _nuova Then Return GridControl.NewItemRowHandle
+                Return bs.Position
             End Get
         End Property
 
         Public Property FocusedColumn As GridColumn
             Get
-                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing OrElse _newItem Then Return If(_prevCol, Columns.FirstOrDefault(Function(c) c.Visible))
+                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return If(_prevCol, Columns.FirstOrDefault(Function(c) c.Visible))
                 Return Columns(_grid.Grid.Columns(_grid.Grid.CurrentCell.ColumnIndex).Name)
             End Get
             Set(value As GridColumn)
                 If _grid Is Nothing OrElse value Is Nothing OrElse Not _grid.Grid.Columns.Contains(value.Name) Then Return
-                If _newItem Then
-                    _prevCol = value
-                    Return
-                End If
                 Dim g As DataGridView = _grid.Grid
                 Dim r As Integer = If(g.CurrentCell Is Nothing, 0, g.CurrentCell.RowIndex)
                 If r < g.Rows.Count Then g.CurrentCell = g.Rows(r).Cells(value.Name)
             End Set
         End Property
 
-        ''' <summary>The row at the handle, from the bound rows.</summary>
+        ''' <summary>The row at the handle; on the new-item row, its row once a value was given.</summary>
         Public Function GetDataRow(ByVal rowHandle As Integer) As DataRow
+            If rowHandle = GridControl.NewItemRowHandle Then Return If(NuovaRiga IsNot Nothing AndAlso _nuovaIniziata, _nuova.Row, Nothing)
             Dim bs As BindingSource = Binding
             If bs Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= bs.Count Then Return Nothing
             Dim drv As DataRowView = TryCast(bs(rowHandle), DataRowView)
@@ -447,7 +454,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>The value in the focused cell, as it stands in its editor.</summary>
         Public ReadOnly Property EditingValue As Object
             Get
-                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing OrElse _newItem Then Return Nothing
+                If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return Nothing
                 Dim cell As DataGridViewCell = _grid.Grid.CurrentCell
                 If _grid.Grid.IsCurrentCellInEditMode Then Return cell.EditedFormattedValue
                 Return cell.Value
@@ -475,71 +482,83 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid.Grid.IsCurrentCellInEditMode Then _grid.Grid.EndEdit()
         End Sub
 
-        ''' <summary>Writes the cell of the focused row; on the new-item row, the row is added first.</summary>
+        ''' <summary>Writes the cell of the focused row (on the new-item row, the new row gets its first value).</summary>
         Public Sub SetFocusedRowCellValue(ByVal column As GridColumn, ByVal value As Object)
             CloseEditor()
             Dim bs As BindingSource = Binding
             If bs Is Nothing Then Return
-            Dim bNew As Boolean = _newItem OrElse bs.Current Is Nothing
-            Dim drv As DataRowView = TryCast(If(bNew, bs.AddNew(), bs.Current), DataRowView)
+            If bs.Current Is Nothing Then FocusNewItemRow()
+            Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
             If drv Is Nothing Then Return
+            If drv Is NuovaRiga Then _nuovaIniziata = True
             drv(column.FieldName) = If(value, DBNull.Value)
-            If bNew Then
-                Dim b As Boolean = _building
-                _building = True
-                Try
-                    drv.EndEdit()
-                    bs.Position = bs.IndexOf(drv)
-                    _newItem = False
-                    MoveCurrentCell(bs.Position)
-                    _prevRow = bs.Position
-                Finally
-                    _building = b
-                End Try
-            End If
             _grid.Grid.InvalidateRow(Math.Max(0, bs.Position))
         End Sub
 
-        ''' <summary>Moves the focus to the new-item row at the bottom (to the column, when given).</summary>
+        ''' <summary>Adds the new-item row at the bottom and moves the focus to it (to the column, when given).</summary>
         Public Sub FocusNewItemRow(Optional ByVal column As GridColumn = Nothing)
-            If _grid Is Nothing Then Return
+            Dim bs As BindingSource = Binding
+            If _grid Is Nothing OrElse bs Is Nothing OrElse Not AllowNewItemRow Then Return
             CloseEditor()
-            If Binding IsNot Nothing Then Binding.EndEdit()
-            _newItem = True
-            If column IsNot Nothing Then _prevCol = column
+            If NuovaRiga Is Nothing Then
+                If Not LasciaRiga() Then Return
+                bs.EndEdit()
+                _nuovaIniziata = False
+                _nuova = CType(bs.AddNew(), DataRowView)
+            End If
+            Dim g As DataGridView = _grid.Grid
+            Dim nRiga As Integer = bs.IndexOf(_nuova)
+            Dim nCol As Integer = If(column IsNot Nothing AndAlso g.Columns.Contains(column.Name), g.Columns(column.Name).Index, If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex))
+            MoveCurrentCell(nRiga, nCol)
             RaiseFocusEvents()
         End Sub
 
-        Private Sub MoveCurrentCell(ByVal position As Integer)
+        Private Sub MoveCurrentCell(ByVal position As Integer, ByVal nCol As Integer)
             Dim g As DataGridView = _grid.Grid
-            If position < 0 OrElse position >= g.Rows.Count Then Return
-            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex)
+            If position < 0 OrElse position >= g.Rows.Count OrElse nCol < 0 Then Return
             Dim b As Boolean = _building
             _building = True
             Try
-                g.CurrentCell = g.Rows(position).Cells(col)
+                g.CurrentCell = g.Rows(position).Cells(nCol)
             Finally
                 _building = b
             End Try
         End Sub
 
-        ''' <summary>Moves the focus to the row at the position of the bound rows.</summary>
+        ''' <summary>Moves the focus to the row at the position of the bound rows, after the row left allows it.</summary>
         Public Sub FocusRow(ByVal position As Integer)
             If _grid Is Nothing Then Return
             Dim g As DataGridView = _grid.Grid
-            If position < 0 OrElse position >= g.Rows.Count Then Return
-            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, g.CurrentCell.ColumnIndex)
-            If col < 0 OrElse (position <> FocusedRowHandle AndAlso Not LasciaRiga()) Then Return
-            _newItem = False
-            MoveCurrentCell(position)
+            If position < 0 OrElse position >= g.Rows.Count OrElse position = FocusedRowHandle Then Return
+            If Not LasciaRiga() Then Return
+            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex)
+            MoveCurrentCell(position, col)
+            Binding.Position = position
+            ScartaNuovaRiga()
             RaiseFocusEvents()
+        End Sub
+
+        ''' <summary>A new-item row left without a value is dropped.</summary>
+        Private Sub ScartaNuovaRiga()
+            If NuovaRiga Is Nothing OrElse _nuovaIniziata OrElse Binding.Current Is _nuova Then Return
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                _nuova.CancelEdit()
+                _nuova = Nothing
+            Finally
+                _building = b
+            End Try
         End Sub
 
         Private Sub Grid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
             If _building Then Return
-            Dim g As DataGridView = _grid.Grid
-            _newItem = g.CurrentCell IsNot Nothing AndAlso g.CurrentCell.RowIndex = g.NewRowIndex
+            ScartaNuovaRiga()
             RaiseFocusEvents()
+        End Sub
+
+        Private Sub Grid_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+            If NuovaRiga IsNot Nothing AndAlso Binding.Current Is _nuova Then _nuovaIniziata = True
         End Sub
 
         Protected Sub RaiseFocusEvents()
@@ -565,9 +584,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent FocusedColumnChanged(Me, e)
         End Sub
 
-        ''' <summary>True when the focused row has edits not yet accepted.</summary>
+        ''' <summary>True when the focused row has edits not yet accepted (a new row once it has a value).</summary>
         Public Function IsFocusedRowChanged() As Boolean
-            If _grid Is Nothing Then Return False
+            If _grid Is Nothing OrElse Binding Is Nothing Then Return False
+            If NuovaRiga IsNot Nothing AndAlso Binding.Current Is _nuova Then Return _nuovaIniziata
             If _grid.Grid.IsCurrentRowDirty Then Return True
             Dim dr As DataRow = GetFocusedDataRow()
             Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified OrElse dr.HasVersion(DataRowVersion.Proposed))
