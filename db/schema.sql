@@ -101,4 +101,125 @@ CREATE TABLE artfasi (
 
 -- ==== Hlap, Depr, Lotc (FRMMGHLAP, FRMMGDEPR, FRMMGLOTC) ====
 
+-- Stock progressives of an article per warehouse and phase (ap_ordap/ap_impegap: the part of the
+-- ordered/committed quantity that comes from open orders; the rest is the executive part)
+CREATE TABLE artpro (
+    codditt     varchar(12)  NOT NULL,
+    ap_codart   varchar(50)  NOT NULL,
+    ap_magaz    integer      NOT NULL,
+    ap_fase     integer      NOT NULL DEFAULT 0,
+    ap_esist    numeric(18,3) NOT NULL DEFAULT 0,
+    ap_ordin    numeric(18,3) NOT NULL DEFAULT 0,
+    ap_impeg    numeric(18,3) NOT NULL DEFAULT 0,
+    ap_prenot   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_ordap    numeric(18,3) NOT NULL DEFAULT 0,
+    ap_impegap  numeric(18,3) NOT NULL DEFAULT 0,
+    ap_giaini   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_carfor   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_carpro   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_carvar   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_rescli   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_scacli   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_scapro   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_scavar   numeric(18,3) NOT NULL DEFAULT 0,
+    ap_resfor   numeric(18,3) NOT NULL DEFAULT 0,
+    PRIMARY KEY (codditt, ap_codart, ap_magaz, ap_fase)
+);
+
+-- Job orders (the decode of lp_commeca/apt_commeca)
+CREATE TABLE commess (
+    codditt     varchar(12)  NOT NULL,
+    co_comme    integer      NOT NULL,
+    co_descr    varchar(40)  NOT NULL DEFAULT '',
+    PRIMARY KEY (codditt, co_comme)
+);
+
+-- Lots of an article (the decode of lp_lotto/apt_lotto)
+CREATE TABLE lotti (
+    codditt     varchar(12)  NOT NULL,
+    lo_codart   varchar(50)  NOT NULL,
+    lo_lotto    integer      NOT NULL,
+    lo_descr    varchar(40)  NOT NULL DEFAULT '',
+    PRIMARY KEY (codditt, lo_codart, lo_lotto)
+);
+
+-- Progressives by job order, lot and location (quantities and values)
+CREATE TABLE lotcpro (
+    codditt     varchar(12)  NOT NULL,
+    lp_codart   varchar(50)  NOT NULL,
+    lp_magaz    integer      NOT NULL,
+    lp_fase     integer      NOT NULL DEFAULT 0,
+    lp_commeca  integer      NOT NULL DEFAULT 0,
+    lp_lotto    integer      NOT NULL DEFAULT 0,
+    lp_ubicaz   varchar(18)  NOT NULL DEFAULT '',
+    lp_esist    numeric(18,3) NOT NULL DEFAULT 0,
+    lp_qtalif   numeric(18,3) NOT NULL DEFAULT 0,
+    lp_vqtalif  numeric(18,2) NOT NULL DEFAULT 0,
+    lp_giaini   numeric(18,3) NOT NULL DEFAULT 0,
+    lp_vgiaini  numeric(18,2) NOT NULL DEFAULT 0,
+    lp_prenot   numeric(18,3) NOT NULL DEFAULT 0,
+    lp_vprenot  numeric(18,2) NOT NULL DEFAULT 0,
+    lp_ordin    numeric(18,3) NOT NULL DEFAULT 0,
+    lp_vordin   numeric(18,2) NOT NULL DEFAULT 0,
+    lp_impeg    numeric(18,3) NOT NULL DEFAULT 0,
+    lp_vimpeg   numeric(18,2) NOT NULL DEFAULT 0,
+    PRIMARY KEY (codditt, lp_codart, lp_magaz, lp_fase, lp_commeca, lp_lotto, lp_ubicaz)
+);
+
+-- The same by size: 24 sizes of each quantity
+CREATE TABLE lotcprotc (
+    codditt     varchar(12)  NOT NULL,
+    apt_codart  varchar(50)  NOT NULL,
+    apt_magaz   integer      NOT NULL,
+    apt_fase    integer      NOT NULL DEFAULT 0,
+    apt_commeca integer      NOT NULL DEFAULT 0,
+    apt_lotto   integer      NOT NULL DEFAULT 0,
+    apt_ubicaz  varchar(18)  NOT NULL DEFAULT '',
+    apt_esist01 numeric(18,3) NOT NULL DEFAULT 0, apt_esist02 numeric(18,3) NOT NULL DEFAULT 0, apt_esist03 numeric(18,3) NOT NULL DEFAULT 0, apt_esist04 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_esist05 numeric(18,3) NOT NULL DEFAULT 0, apt_esist06 numeric(18,3) NOT NULL DEFAULT 0, apt_esist07 numeric(18,3) NOT NULL DEFAULT 0, apt_esist08 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_esist09 numeric(18,3) NOT NULL DEFAULT 0, apt_esist10 numeric(18,3) NOT NULL DEFAULT 0, apt_esist11 numeric(18,3) NOT NULL DEFAULT 0, apt_esist12 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_esist13 numeric(18,3) NOT NULL DEFAULT 0, apt_esist14 numeric(18,3) NOT NULL DEFAULT 0, apt_esist15 numeric(18,3) NOT NULL DEFAULT 0, apt_esist16 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_esist17 numeric(18,3) NOT NULL DEFAULT 0, apt_esist18 numeric(18,3) NOT NULL DEFAULT 0, apt_esist19 numeric(18,3) NOT NULL DEFAULT 0, apt_esist20 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_esist21 numeric(18,3) NOT NULL DEFAULT 0, apt_esist22 numeric(18,3) NOT NULL DEFAULT 0, apt_esist23 numeric(18,3) NOT NULL DEFAULT 0, apt_esist24 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot01 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot02 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot03 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot04 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot05 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot06 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot07 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot08 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot09 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot10 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot11 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot12 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot13 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot14 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot15 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot16 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot17 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot18 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot19 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot20 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_prenot21 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot22 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot23 numeric(18,3) NOT NULL DEFAULT 0, apt_prenot24 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin01 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin02 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin03 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin04 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin05 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin06 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin07 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin08 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin09 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin10 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin11 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin12 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin13 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin14 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin15 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin16 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin17 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin18 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin19 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin20 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_ordin21 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin22 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin23 numeric(18,3) NOT NULL DEFAULT 0, apt_ordin24 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg01 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg02 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg03 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg04 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg05 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg06 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg07 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg08 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg09 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg10 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg11 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg12 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg13 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg14 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg15 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg16 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg17 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg18 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg19 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg20 numeric(18,3) NOT NULL DEFAULT 0,
+    apt_impeg21 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg22 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg23 numeric(18,3) NOT NULL DEFAULT 0, apt_impeg24 numeric(18,3) NOT NULL DEFAULT 0,
+    PRIMARY KEY (codditt, apt_codart, apt_magaz, apt_fase, apt_commeca, apt_lotto, apt_ubicaz)
+);
+
+-- Order rows (the orders zoom of FRMMGHLAP)
+CREATE TABLE movord (
+    codditt     varchar(12)  NOT NULL,
+    mo_tipork   varchar(1)   NOT NULL,
+    mo_anno     integer      NOT NULL,
+    mo_serie    varchar(3)   NOT NULL DEFAULT '',
+    mo_numord   integer      NOT NULL,
+    mo_riga     integer      NOT NULL,
+    mo_codart   varchar(50)  NOT NULL DEFAULT '',
+    mo_descr    varchar(40)  NOT NULL DEFAULT '',
+    mo_fase     integer      NOT NULL DEFAULT 0,
+    mo_magaz    integer      NOT NULL DEFAULT 0,
+    mo_magaz2   integer      NOT NULL DEFAULT 0,
+    mo_datcons  timestamp,
+    mo_quant    numeric(18,3) NOT NULL DEFAULT 0,
+    mo_quaeva   numeric(18,3) NOT NULL DEFAULT 0,
+    mo_flevas   varchar(1)   NOT NULL DEFAULT 'C',
+    PRIMARY KEY (codditt, mo_tipork, mo_anno, mo_serie, mo_numord, mo_riga)
+);
+
 -- ==== Hlat (FRMMGHLAT, FRMMGHLAT_F) ====

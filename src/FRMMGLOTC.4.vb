@@ -101,30 +101,30 @@ Partial Public Class FRMMGLOTC
             apt_prenot23.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994230686434011, "Prenotato 23"), oApp.FormatQta, 15) 'Cqnt, si somma
             apt_prenot24.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994230703011695, "Prenotato 24"), oApp.FormatQta, 15) 'Cqnt, si somma
 
-            apt_prenot01.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238735102884, "Ordinato 01"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot02.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238781641652, "Ordinato 02"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot03.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238797359589, "Ordinato 03"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot04.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238813780441, "Ordinato 04"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot05.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238833247254, "Ordinato 05"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot06.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238849902413, "Ordinato 06"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot07.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238866479468, "Ordinato 07"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot08.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238883759435, "Ordinato 08"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot09.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238907287522, "Ordinato 09"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot10.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238922849256, "Ordinato 10"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot11.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238941847456, "Ordinato 11"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot12.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238989294139, "Ordinato 12"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot13.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239005168279, "Ordinato 13"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot14.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239021608665, "Ordinato 14"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot15.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239037951414, "Ordinato 15"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot16.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239383570192, "Ordinato 16"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot17.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239078525166, "Ordinato 17"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot18.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239094633612, "Ordinato 18"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot19.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239114334727, "Ordinato 19"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot20.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239413346406, "Ordinato 20"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot21.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239428830041, "Ordinato 21"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot22.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239445797601, "Ordinato 22"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot23.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239461827944, "Ordinato 23"), oApp.FormatQta, 15) 'Cqnt, si somma
-            apt_prenot24.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239486996164, "Ordinato 24"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin01.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238735102884, "Ordinato 01"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin02.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238781641652, "Ordinato 02"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin03.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238797359589, "Ordinato 03"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin04.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238813780441, "Ordinato 04"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin05.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238833247254, "Ordinato 05"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin06.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238849902413, "Ordinato 06"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin07.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238866479468, "Ordinato 07"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin08.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238883759435, "Ordinato 08"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin09.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238907287522, "Ordinato 09"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin10.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238922849256, "Ordinato 10"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin11.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238941847456, "Ordinato 11"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin12.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994238989294139, "Ordinato 12"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin13.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239005168279, "Ordinato 13"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin14.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239021608665, "Ordinato 14"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin15.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239037951414, "Ordinato 15"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin16.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239383570192, "Ordinato 16"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin17.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239078525166, "Ordinato 17"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin18.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239094633612, "Ordinato 18"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin19.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239114334727, "Ordinato 19"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin20.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239413346406, "Ordinato 20"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin21.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239428830041, "Ordinato 21"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin22.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239445797601, "Ordinato 22"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin23.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239461827944, "Ordinato 23"), oApp.FormatQta, 15) 'Cqnt, si somma
+            apt_ordin24.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130994239486996164, "Ordinato 24"), oApp.FormatQta, 15) 'Cqnt, si somma
 
             ' Committed quantity, 24 columns with the same format and length as the other quantity
             ' groups.

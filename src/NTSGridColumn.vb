@@ -26,7 +26,7 @@ Public Class NTSGridColumn
 
     Public Overrides ReadOnly Property CanEdit As Boolean
         Get
-            Return _enabled AndAlso MyBase.CanEdit
+            Return _enabled AndAlso MyBase.CanEdit AndAlso Not (TypeOf View Is NTSGridView AndAlso Not CType(View, NTSGridView).NTSAllowUpdate)
         End Get
     End Property
 

@@ -8,8 +8,28 @@ Public Class NTSGridView
     Inherits DevExpress.XtraGrid.Views.Grid.GridView
 
     Private oMenu As CLE__MENU
-    Public Property NTSAllowInsert As Boolean = True
-    Public Property NTSAllowUpdate As Boolean = True
+    Private _bAllowInsert As Boolean = True
+    Private _bAllowUpdate As Boolean = True
+    ''' <summary>Rows may be added (the new-item row shows); a change shows at once.</summary>
+    Public Property NTSAllowInsert As Boolean
+        Get
+            Return _bAllowInsert
+        End Get
+        Set(value As Boolean)
+            _bAllowInsert = value
+            RefreshColumns()
+        End Set
+    End Property
+    ''' <summary>The cells may be edited (else every column is read-only); a change shows at once.</summary>
+    Public Property NTSAllowUpdate As Boolean
+        Get
+            Return _bAllowUpdate
+        End Get
+        Set(value As Boolean)
+            _bAllowUpdate = value
+            RefreshColumns()
+        End Set
+    End Property
     Public Property NTSAllowDelete As Boolean = True
     Public Property NTSMenuContext As Object
 

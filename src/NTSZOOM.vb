@@ -17,6 +17,19 @@ Public Module NTSZOOM
             Case "ZOOMARTFASI"
                 If oPatb Is Nothing Then Return False
                 dtt = oMenu.oCleComm.ApriTabella("SELECT af_fase, af_descr FROM artfasi WHERE codditt = @p0 AND af_codart = @p1 ORDER BY af_fase", strDitta, oPatb.strTipo)
+            Case "ZOOMMOVORD"
+                ' The order rows that the caller's where clause (strDescr) selects, of its article when
+                ' one is given; the chosen row comes back in oPatb.oParam as a DataTable.
+                If oPatb Is Nothing Then Return False
+                dtt = oMenu.oCleComm.ApriTabella("SELECT mo_tipork, mo_anno, mo_serie, mo_numord, mo_riga, mo_codart, mo_descr, mo_fase, mo_magaz, mo_magaz2, mo_datcons, mo_quant, mo_quaeva FROM movord WHERE " & oPatb.strDescr &
+                                                 If(oPatb.strCodart <> "", " AND movord.mo_codart = @p0", "") & " ORDER BY mo_datcons, mo_tipork, mo_anno, mo_serie, mo_numord, mo_riga", oPatb.strCodart)
+                Dim drScelta As DataRow = oMenu.App.ZoomScegli(strZoom, dtt)
+                If drScelta Is Nothing Then Return False
+                Dim dttScelte As DataTable = dtt.Clone()
+                dttScelte.ImportRow(drScelta)
+                oPatb.oParam = dttScelte
+                strIn = NTSCStr(drScelta!mo_numord)
+                Return True
             Case Else
                 oMenu.App.MsgBoxErr(oMenu.App.Tr(Nothing, 0, "Zoom " & strZoom & " non disponibile."))
                 Return False

@@ -263,6 +263,17 @@ Namespace DevExpress.XtraBars
                 If host Is Nothing Then host = _form
                 If host Is Nothing Then Continue For
                 b.ToolStrip.Dock = If(host Is _form, DockStyle.Top, DockStyle.Fill)
+                ' A bar too long for the form wraps onto more rows (Mono paints overflowed items wrong).
+                If b.DockStyle = BarDockStyle.Top OrElse b.DockStyle = BarDockStyle.Bottom Then
+                    Dim ts As ToolStrip = b.ToolStrip, hostBar As Control = host
+                    ts.LayoutStyle = ToolStripLayoutStyle.Flow
+                    ts.AutoSize = False
+                    AddHandler ts.SizeChanged, Sub()
+                                                   Dim h As Integer = ts.GetPreferredSize(New Size(ts.Width, 0)).Height
+                                                   If h > 0 AndAlso h <> ts.Height Then ts.Height = h
+                                                   If hostBar IsNot _form AndAlso hostBar.Height < ts.Height Then hostBar.Height = ts.Height
+                                               End Sub
+                End If
                 host.Controls.Add(b.ToolStrip)
                 If host IsNot _form Then host.Height = Math.Max(host.Height, b.ToolStrip.PreferredSize.Height)
             Next
