@@ -270,8 +270,8 @@ Namespace DevExpress.XtraBars
                     ts.AutoSize = False
                     AddHandler ts.SizeChanged, Sub()
                                                    Dim h As Integer = ts.GetPreferredSize(New Size(ts.Width, 0)).Height
-                                                   If h > 0 AndAlso h <> ts.Height Then ts.Height = h
-                                                   If hostBar IsNot _form AndAlso hostBar.Height < ts.Height Then hostBar.Height = ts.Height
+                                                   If h <= 0 Then Return
+                                                   If hostBar Is _form Then ts.Height = h Else hostBar.Height = h
                                                End Sub
                 End If
                 host.Controls.Add(b.ToolStrip)
