@@ -93,8 +93,8 @@ Public Class FRMMGHLAPTests
         frm.dcHlap.Position = 1
         frm.tlbOrdini.PerformClick()
         Assert.True(oApp.Detto("ZOOM:ZOOMMOVORD"))
-        Assert.Equal({"1", "2"}, lOrdini.OrderBy(Function(s) s).ToArray())
-        Assert.Equal(NTSCStr(oApp.Sql("SELECT mo_numord FROM movord WHERE mo_numord IN (1, 2) ORDER BY mo_datcons, mo_tipork, mo_numord OFFSET 1").Rows(0)(0)), NTSZOOM.strIn)
+        Assert.Equal({"1", "2"}, lOrdini.ToArray())
+        Assert.Equal("2", NTSZOOM.strIn)
     End Sub
 
     <Fact>
