@@ -16,7 +16,7 @@ ver=$(ls /etc/postgresql | sort -n | tail -1)
 pg_ctlcluster "$ver" main status >/dev/null 2>&1 || pg_ctlcluster "$ver" main start
 for i in $(seq 1 30); do pg_isready -q -h localhost && break; sleep 1; done
 su postgres -c "psql -q -v ON_ERROR_STOP=1" <<SQL
-DROP DATABASE IF EXISTS $db;
+DROP DATABASE IF EXISTS $db WITH (FORCE);
 DO \$\$ BEGIN
   IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'sytavan') THEN CREATE ROLE sytavan LOGIN PASSWORD 'sytavan'; END IF;
 END \$\$;
