@@ -26,7 +26,7 @@ Public Class CLE__APP
         Dim strBase As String = AppDomain.CurrentDomain.BaseDirectory
         ConnectionString = s("ConnectionString")
         Ditta = If(s("Ditta"), "")
-        User = If(s("Operatore"), Environment.UserName)
+        User = If(String.IsNullOrEmpty(s("Operatore")), Environment.UserName, s("Operatore"))
         ServerDir = strBase
         NetDir = strBase
         ChildImageDir = IO.Path.Combine(strBase, If(s("ChildImageDir"), "Images"))

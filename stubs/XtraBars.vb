@@ -263,19 +263,16 @@ Namespace DevExpress.XtraBars
                 If host Is Nothing Then host = _form
                 If host Is Nothing Then Continue For
                 b.ToolStrip.Dock = If(host Is _form, DockStyle.Top, DockStyle.Fill)
-                ' A bar too long for the form wraps onto more rows (Mono paints overflowed items wrong).
-                If b.DockStyle = BarDockStyle.Top OrElse b.DockStyle = BarDockStyle.Bottom Then
-                    Dim ts As ToolStrip = b.ToolStrip, hostBar As Control = host
-                    ts.LayoutStyle = ToolStripLayoutStyle.Flow
-                    ts.AutoSize = False
-                    AddHandler ts.SizeChanged, Sub()
-                                                   Dim h As Integer = ts.GetPreferredSize(New Size(ts.Width, 0)).Height
-                                                   If h <= 0 Then Return
-                                                   If hostBar Is _form Then ts.Height = h Else hostBar.Height = h
-                                               End Sub
-                End If
                 host.Controls.Add(b.ToolStrip)
-                If host IsNot _form Then host.Height = Math.Max(host.Height, b.ToolStrip.PreferredSize.Height)
+                If host IsNot _form Then
+                    host.Height = Math.Max(host.Height, b.ToolStrip.PreferredSize.Height)
+                    ' A bar longer than the form wraps onto more rows: its side grows to show them.
+                    Dim ts As ToolStrip = b.ToolStrip, lato As Control = host
+                    AddHandler ts.Layout, Sub()
+                                              Dim h As Integer = ts.Items.Cast(Of ToolStripItem).Where(Function(i) i.Available).Select(Function(i) i.Bounds.Bottom + i.Margin.Bottom).DefaultIfEmpty(0).Max() + ts.Padding.Bottom
+                                              If h > 0 AndAlso lato.Height <> h Then lato.Height = h
+                                          End Sub
+                End If
             Next
         End Sub
 

@@ -269,15 +269,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property EnableAppearanceFocusedRow As Boolean
     End Class
 
+    ''' <summary>
+    ''' The rows of the bound source, shown by the grid in virtual mode, with a new-item row at the
+    ''' bottom. A value typed there adds the row; the row stays the new-item row until it is left.
+    ''' Leaving a changed row raises BeforeLeaveRow, which may keep the focus on it.
+    ''' </summary>
     Public Class GridView
         Inherits BaseView
         Private _grid As GridControl
+        Private _bs As BindingSource
         Private _enabled As Boolean = True
         Private _prevRow As Integer = Integer.MinValue
         Private _prevCol As GridColumn
         Private _building As Boolean
-        Private _nuova As DataRowView
-        Private _nuovaIniziata As Boolean
+        Private _riga As Integer = -1
+        Private _nuova As DataRow
 
         Public Property ActiveFilterEnabled As Boolean
         Public Property CustomizationFormBounds As Rectangle
@@ -329,28 +335,102 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Overrides Sub Attach(ByVal grid As GridControl)
             If grid Is _grid OrElse grid Is Nothing Then Return
             _grid = grid
-            AddHandler grid.Grid.CurrentCellChanged, AddressOf Grid_CurrentCellChanged
-            AddHandler grid.Grid.RowValidating, AddressOf Grid_RowValidating
-            AddHandler grid.Grid.CellBeginEdit, AddressOf Grid_CellBeginEdit
-            AddHandler grid.Grid.DataError, Sub(s, e) e.ThrowException = False
+            Dim g As DataGridView = grid.Grid
+            g.VirtualMode = True
+            g.AllowUserToAddRows = False
+            g.AllowUserToDeleteRows = False
+            AddHandler g.CellValueNeeded, AddressOf Grid_CellValueNeeded
+            AddHandler g.CellValuePushed, AddressOf Grid_CellValuePushed
+            AddHandler g.CellFormatting, AddressOf Grid_CellFormatting
+            AddHandler g.CurrentCellChanged, AddressOf Grid_CurrentCellChanged
+            AddHandler g.DataError, Sub(s, e) e.ThrowException = False
             RefreshColumns()
         End Sub
 
         Friend Overrides Sub Bind(ByVal dataSource As Object)
             If _grid Is Nothing Then Return
-            _building = True
-            _grid.Grid.DataSource = dataSource
-            _building = False
+            If _bs IsNot Nothing Then
+                RemoveHandler _bs.ListChanged, AddressOf Bs_ListChanged
+                RemoveHandler _bs.PositionChanged, AddressOf Bs_PositionChanged
+            End If
+            _bs = TryCast(dataSource, BindingSource)
+            If _bs Is Nothing AndAlso dataSource IsNot Nothing Then _bs = New BindingSource(dataSource, "")
+            _nuova = Nothing
+            If _bs IsNot Nothing Then
+                AddHandler _bs.ListChanged, AddressOf Bs_ListChanged
+                AddHandler _bs.PositionChanged, AddressOf Bs_PositionChanged
+            End If
             RefreshColumns()
+            AggiornaRighe()
             RaiseFocusEvents()
         End Sub
 
         Protected ReadOnly Property Binding As BindingSource
             Get
-                If _grid Is Nothing Then Return Nothing
-                Return TryCast(_grid.DataSource, BindingSource)
+                Return _bs
             End Get
         End Property
+
+        ''' <summary>Index of the grid row that stands for the new-item row (-1: none).</summary>
+        Private ReadOnly Property RigaNuovoElemento As Integer
+            Get
+                If _bs Is Nothing OrElse Not (_enabled AndAlso AllowNewItemRow) Then Return -1
+                Return _bs.Count
+            End Get
+        End Property
+
+        ''' <summary>The grid's rows follow the bound ones; the focus follows the position.</summary>
+        Private Sub AggiornaRighe()
+            If _grid Is Nothing Then Return
+            Dim g As DataGridView = _grid.Grid
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                Dim n As Integer = If(_bs Is Nothing, 0, _bs.Count) + If(RigaNuovoElemento >= 0, 1, 0)
+                If g.RowCount <> n Then g.RowCount = n
+                If _nuova IsNot Nothing AndAlso (_nuova.RowState = DataRowState.Detached OrElse _nuova.RowState = DataRowState.Deleted) Then _nuova = Nothing
+                g.Invalidate()
+            Finally
+                _building = b
+            End Try
+            If _riga <> RigaNuovoElemento OrElse _riga < 0 Then Bs_PositionChanged(Nothing, EventArgs.Empty)
+        End Sub
+
+        Private Sub Bs_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso _grid IsNot Nothing AndAlso e.NewIndex < _grid.Grid.RowCount Then
+                _grid.Grid.InvalidateRow(e.NewIndex)
+            Else
+                AggiornaRighe()
+            End If
+        End Sub
+
+        Private Sub Bs_PositionChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If _grid Is Nothing OrElse _bs Is Nothing OrElse _building Then Return
+            If _riga = RigaNuovoElemento AndAlso _riga >= 0 Then Return
+            SpostaCella(_bs.Position, -1)
+            RaiseFocusEvents()
+        End Sub
+
+        ''' <summary>Puts the grid's current cell on the row (and column), without the leave-row checks.</summary>
+        Private Sub SpostaCella(ByVal nRiga As Integer, ByVal nCol As Integer)
+            Dim g As DataGridView = _grid.Grid
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                If nRiga < 0 OrElse nRiga >= g.RowCount Then
+                    _riga = -1
+                    If g.RowCount = 0 Then g.CurrentCell = Nothing
+                    Return
+                End If
+                If nCol < 0 Then nCol = If(g.CurrentCell IsNot Nothing, g.CurrentCell.ColumnIndex, If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1))
+                If nCol < 0 OrElse Not g.Columns(nCol).Visible Then nCol = If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1)
+                If nCol >= 0 Then g.CurrentCell = g.Rows(nRiga).Cells(nCol)
+                _riga = nRiga
+                If nRiga < _bs.Count AndAlso _bs.Position <> nRiga Then _bs.Position = nRiga
+            Finally
+                _building = b
+            End Try
+        End Sub
 
         ''' <summary>
         ''' Gives each view column its grid column (a list of values for a column that has one) and
@@ -363,27 +443,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim g As DataGridView = _grid.Grid
                 For Each c As GridColumn In Columns
                     Dim dc As DataGridViewColumn = If(g.Columns.Contains(c.Name), g.Columns(c.Name), Nothing)
-                    If dc IsNot Nothing AndAlso (c.ComboSource IsNot Nothing) <> (TypeOf dc Is DataGridViewComboBoxColumn) Then
-                        g.Columns.Remove(dc)
-                        dc = Nothing
-                    End If
                     If dc Is Nothing Then
-                        If c.ComboSource IsNot Nothing Then
-                            Dim cb As New DataGridViewComboBoxColumn
-                            cb.DataSource = c.ComboSource
-                            cb.DisplayMember = c.ComboDisplayMember
-                            cb.ValueMember = c.ComboValueMember
-                            cb.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
-                            dc = cb
-                        Else
-                            dc = New DataGridViewTextBoxColumn
-                        End If
+                        dc = New DataGridViewTextBoxColumn
                         dc.Name = c.Name
-                        dc.DataPropertyName = c.FieldName
                         dc.SortMode = DataGridViewColumnSortMode.NotSortable
                         g.Columns.Add(dc)
                     End If
-                    If c.MaxLength > 0 AndAlso TypeOf dc Is DataGridViewTextBoxColumn Then CType(dc, DataGridViewTextBoxColumn).MaxInputLength = c.MaxLength
+                    If c.MaxLength > 0 Then CType(dc, DataGridViewTextBoxColumn).MaxInputLength = c.MaxLength
                     If dc.HeaderText <> c.Caption Then dc.HeaderText = c.Caption
                     If dc.ReadOnly = (_enabled AndAlso c.CanEdit) Then dc.ReadOnly = Not dc.ReadOnly
                     If dc.DefaultCellStyle.Format <> c.DisplayFormat Then dc.DefaultCellStyle.Format = c.DisplayFormat
@@ -394,50 +460,117 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If g.Columns(c.Name).DisplayIndex <> n Then g.Columns(c.Name).DisplayIndex = n
                     n += 1
                 Next
-                g.AllowUserToAddRows = False
-                g.AllowUserToDeleteRows = False
             Finally
                 _building = False
             End Try
+            AggiornaRighe()
         End Sub
 
-        ''' <summary>The new-item row: a row added at the bottom and not yet written to the rows.</summary>
-        Private ReadOnly Property NuovaRiga As DataRowView
-            Get
-                If _nuova IsNot Nothing AndAlso Not _nuova.IsNew Then _nuova = Nothing
-                Return _nuova
-            End Get
-        End Property
+        Private Function Colonna(ByVal nCol As Integer) As GridColumn
+            Return Columns(_grid.Grid.Columns(nCol).Name)
+        End Function
+
+        Private Function RigaVista(ByVal nRiga As Integer) As DataRowView
+            If _bs Is Nothing OrElse nRiga < 0 OrElse nRiga >= _bs.Count Then Return Nothing
+            Return TryCast(_bs(nRiga), DataRowView)
+        End Function
+
+        Private Sub Grid_CellValueNeeded(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs)
+            Dim drv As DataRowView = RigaVista(e.RowIndex)
+            Dim c As GridColumn = Colonna(e.ColumnIndex)
+            If drv Is Nothing OrElse c Is Nothing OrElse Not drv.Row.Table.Columns.Contains(c.FieldName) Then Return
+            Dim v As Object = drv(c.FieldName)
+            e.Value = If(IsDBNull(v), Nothing, v)
+        End Sub
+
+        ''' <summary>A column with a list of values shows the description of the code.</summary>
+        Private Sub Grid_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+            Dim c As GridColumn = Colonna(e.ColumnIndex)
+            If c Is Nothing OrElse c.ComboSource Is Nothing OrElse e.Value Is Nothing Then Return
+            For Each dr As DataRow In c.ComboSource.Rows
+                If dr(c.ComboValueMember).ToString() = e.Value.ToString() Then
+                    e.Value = dr(c.ComboDisplayMember)
+                    e.FormattingApplied = True
+                    Exit For
+                End If
+            Next
+        End Sub
+
+        Private Sub Grid_CellValuePushed(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs)
+            Dim c As GridColumn = Colonna(e.ColumnIndex)
+            If c Is Nothing Then Return
+            Dim v As Object = e.Value
+            If c.ComboSource IsNot Nothing AndAlso v IsNot Nothing Then
+                For Each dr As DataRow In c.ComboSource.Rows
+                    If dr(c.ComboDisplayMember).ToString() = v.ToString() Then v = dr(c.ComboValueMember)
+                Next
+            End If
+            ScriviCella(e.RowIndex, c, v)
+        End Sub
+
+        ''' <summary>Writes a value typed or set into the row (on the new-item row, the row is added first).</summary>
+        Private Sub ScriviCella(ByVal nRiga As Integer, ByVal c As GridColumn, ByVal v As Object)
+            Dim drv As DataRowView = RigaVista(nRiga)
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                If drv Is Nothing Then
+                    If nRiga <> RigaNuovoElemento OrElse nRiga < 0 Then Return
+                    drv = CType(_bs.AddNew(), DataRowView)
+                    drv.EndEdit()
+                    _nuova = drv.Row
+                    nRiga = _bs.IndexOf(drv)
+                End If
+                Dim dc As DataColumn = drv.Row.Table.Columns(c.FieldName)
+                If dc Is Nothing Then Return
+                If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v).Trim = "" AndAlso dc.DataType IsNot GetType(String)) Then
+                    v = DBNull.Value
+                ElseIf dc.DataType IsNot v.GetType() Then
+                    v = Convert.ChangeType(v, dc.DataType)
+                End If
+                drv.BeginEdit()
+                drv(c.FieldName) = v
+                drv.EndEdit()
+                _riga = nRiga
+                If _bs.Position <> nRiga Then _bs.Position = nRiga
+            Finally
+                _building = b
+            End Try
+            AggiornaRighe()
+            If _grid.Grid.CurrentCell IsNot Nothing AndAlso _grid.Grid.CurrentCell.RowIndex <> _riga Then SpostaCella(_riga, _grid.Grid.CurrentCell.ColumnIndex)
+            _grid.Grid.InvalidateRow(_riga)
+        End Sub
 
         Public ReadOnly Property FocusedRowHandle As Integer
             Get
-                If _grid Is Nothing Then Return -1
-                Dim bs As BindingSource = Binding
-                If bs Is Nothing Then Return If(_grid.Grid.CurrentCell Is Nothing, -1, _grid.Grid.CurrentCell.RowIndex)
-                If NuovaRiga IsNot Nothing AndAlso bs.Current Is _nuova Then Return GridControl.NewItemRowHandle
-                Return bs.Position
+                If _grid Is Nothing OrElse _bs Is Nothing Then Return -1
+                If _riga >= 0 AndAlso _riga = RigaNuovoElemento Then Return GridControl.NewItemRowHandle
+                Dim drv As DataRowView = RigaVista(_riga)
+                If drv IsNot Nothing AndAlso drv.Row Is _nuova Then Return GridControl.NewItemRowHandle
+                Return _riga
             End Get
         End Property
 
         Public Property FocusedColumn As GridColumn
             Get
                 If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return If(_prevCol, Columns.FirstOrDefault(Function(c) c.Visible))
-                Return Columns(_grid.Grid.Columns(_grid.Grid.CurrentCell.ColumnIndex).Name)
+                Return Colonna(_grid.Grid.CurrentCell.ColumnIndex)
             End Get
             Set(value As GridColumn)
                 If _grid Is Nothing OrElse value Is Nothing OrElse Not _grid.Grid.Columns.Contains(value.Name) Then Return
-                Dim g As DataGridView = _grid.Grid
-                Dim r As Integer = If(g.CurrentCell Is Nothing, 0, g.CurrentCell.RowIndex)
-                If r < g.Rows.Count Then g.CurrentCell = g.Rows(r).Cells(value.Name)
+                If _riga < 0 Then
+                    _prevCol = value
+                    Return
+                End If
+                SpostaCella(_riga, _grid.Grid.Columns(value.Name).Index)
+                RaiseFocusEvents()
             End Set
         End Property
 
         ''' <summary>The row at the handle; on the new-item row, its row once a value was given.</summary>
         Public Function GetDataRow(ByVal rowHandle As Integer) As DataRow
-            If rowHandle = GridControl.NewItemRowHandle Then Return If(NuovaRiga IsNot Nothing AndAlso _nuovaIniziata, _nuova.Row, Nothing)
-            Dim bs As BindingSource = Binding
-            If bs Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= bs.Count Then Return Nothing
-            Dim drv As DataRowView = TryCast(bs(rowHandle), DataRowView)
+            If rowHandle = GridControl.NewItemRowHandle Then Return _nuova
+            Dim drv As DataRowView = RigaVista(rowHandle)
             Return If(drv Is Nothing, Nothing, drv.Row)
         End Function
 
@@ -455,9 +588,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property EditingValue As Object
             Get
                 If _grid Is Nothing OrElse _grid.Grid.CurrentCell Is Nothing Then Return Nothing
-                Dim cell As DataGridViewCell = _grid.Grid.CurrentCell
-                If _grid.Grid.IsCurrentCellInEditMode Then Return cell.EditedFormattedValue
-                Return cell.Value
+                If _grid.Grid.IsCurrentCellInEditMode Then Return _grid.Grid.CurrentCell.EditedFormattedValue
+                Dim c As GridColumn = FocusedColumn
+                Return If(c Is Nothing, Nothing, GetRowCellValue(FocusedRowHandle, c.FieldName))
             End Get
         End Property
 
@@ -482,83 +615,47 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid.Grid.IsCurrentCellInEditMode Then _grid.Grid.EndEdit()
         End Sub
 
-        ''' <summary>Writes the cell of the focused row (on the new-item row, the new row gets its first value).</summary>
         Public Sub SetFocusedRowCellValue(ByVal column As GridColumn, ByVal value As Object)
+            If _grid Is Nothing OrElse _bs Is Nothing OrElse column Is Nothing Then Return
             CloseEditor()
-            Dim bs As BindingSource = Binding
-            If bs Is Nothing Then Return
-            If bs.Current Is Nothing Then FocusNewItemRow()
-            Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
-            If drv Is Nothing Then Return
-            If drv Is NuovaRiga Then _nuovaIniziata = True
-            drv(column.FieldName) = If(value, DBNull.Value)
-            _grid.Grid.InvalidateRow(Math.Max(0, bs.Position))
+            If _riga < 0 Then FocusNewItemRow()
+            ScriviCella(_riga, column, value)
         End Sub
 
-        ''' <summary>Adds the new-item row at the bottom and moves the focus to it (to the column, when given).</summary>
+        ''' <summary>Moves the focus to the new-item row at the bottom (to the column, when given).</summary>
         Public Sub FocusNewItemRow(Optional ByVal column As GridColumn = Nothing)
-            Dim bs As BindingSource = Binding
-            If _grid Is Nothing OrElse bs Is Nothing OrElse Not AllowNewItemRow Then Return
+            If _grid Is Nothing OrElse RigaNuovoElemento < 0 Then Return
             CloseEditor()
-            If NuovaRiga Is Nothing Then
-                If Not LasciaRiga() Then Return
-                bs.EndEdit()
-                _nuovaIniziata = False
-                _nuova = CType(bs.AddNew(), DataRowView)
-            End If
-            Dim g As DataGridView = _grid.Grid
-            Dim nRiga As Integer = bs.IndexOf(_nuova)
-            Dim nCol As Integer = If(column IsNot Nothing AndAlso g.Columns.Contains(column.Name), g.Columns(column.Name).Index, If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex))
-            MoveCurrentCell(nRiga, nCol)
+            If _riga <> RigaNuovoElemento AndAlso Not LasciaRiga() Then Return
+            _nuova = Nothing
+            SpostaCella(RigaNuovoElemento, If(column Is Nothing OrElse Not _grid.Grid.Columns.Contains(column.Name), -1, _grid.Grid.Columns(column.Name).Index))
             RaiseFocusEvents()
         End Sub
 
-        Private Sub MoveCurrentCell(ByVal position As Integer, ByVal nCol As Integer)
-            Dim g As DataGridView = _grid.Grid
-            If position < 0 OrElse position >= g.Rows.Count OrElse nCol < 0 Then Return
-            Dim b As Boolean = _building
-            _building = True
-            Try
-                g.CurrentCell = g.Rows(position).Cells(nCol)
-            Finally
-                _building = b
-            End Try
-        End Sub
-
-        ''' <summary>Moves the focus to the row at the position of the bound rows, after the row left allows it.</summary>
+        ''' <summary>Moves the focus to the row at the position of the bound rows, when the row left allows it.</summary>
         Public Sub FocusRow(ByVal position As Integer)
-            If _grid Is Nothing Then Return
-            Dim g As DataGridView = _grid.Grid
-            If position < 0 OrElse position >= g.Rows.Count OrElse position = FocusedRowHandle Then Return
+            If _grid Is Nothing OrElse position < 0 OrElse position >= _grid.Grid.RowCount OrElse position = _riga Then Return
+            CloseEditor()
             If Not LasciaRiga() Then Return
-            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index, g.CurrentCell.ColumnIndex)
-            MoveCurrentCell(position, col)
-            Binding.Position = position
-            ScartaNuovaRiga()
+            _nuova = Nothing
+            SpostaCella(position, -1)
             RaiseFocusEvents()
         End Sub
 
-        ''' <summary>A new-item row left without a value is dropped.</summary>
-        Private Sub ScartaNuovaRiga()
-            If NuovaRiga Is Nothing OrElse _nuovaIniziata OrElse Binding.Current Is _nuova Then Return
-            Dim b As Boolean = _building
-            _building = True
-            Try
-                _nuova.CancelEdit()
-                _nuova = Nothing
-            Finally
-                _building = b
-            End Try
-        End Sub
-
+        ''' <summary>The operator moved the cell: leaving a row asks first, and may be refused.</summary>
         Private Sub Grid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If _building Then Return
-            ScartaNuovaRiga()
+            If _building OrElse _grid.Grid.CurrentCell Is Nothing Then Return
+            Dim nRiga As Integer = _grid.Grid.CurrentCell.RowIndex
+            If nRiga <> _riga Then
+                Dim nCol As Integer = _grid.Grid.CurrentCell.ColumnIndex
+                If _riga >= 0 AndAlso Not LasciaRiga() Then
+                    _grid.BeginInvoke(New MethodInvoker(Sub() SpostaCella(_riga, nCol)))
+                    Return
+                End If
+                _nuova = Nothing
+                SpostaCella(nRiga, nCol)
+            End If
             RaiseFocusEvents()
-        End Sub
-
-        Private Sub Grid_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If NuovaRiga IsNot Nothing AndAlso Binding.Current Is _nuova Then _nuovaIniziata = True
         End Sub
 
         Protected Sub RaiseFocusEvents()
@@ -584,18 +681,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent FocusedColumnChanged(Me, e)
         End Sub
 
-        ''' <summary>True when the focused row has edits not yet accepted (a new row once it has a value).</summary>
+        ''' <summary>True when the focused row has changes not yet written.</summary>
         Public Function IsFocusedRowChanged() As Boolean
-            If _grid Is Nothing OrElse Binding Is Nothing Then Return False
-            If NuovaRiga IsNot Nothing AndAlso Binding.Current Is _nuova Then Return _nuovaIniziata
-            If _grid.Grid.IsCurrentRowDirty Then Return True
             Dim dr As DataRow = GetFocusedDataRow()
-            Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified OrElse dr.HasVersion(DataRowVersion.Proposed))
+            Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified)
         End Function
-
-        Private Sub Grid_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If Not _building AndAlso Not LasciaRiga() Then e.Cancel = True
-        End Sub
 
         ''' <summary>Before the focused row is left: a changed row raises BeforeLeaveRow, which may keep it.</summary>
         Private Function LasciaRiga() As Boolean

@@ -36,7 +36,7 @@ Public Class FRMMGARMATests
         Dim dt As DataTable = frm.dsArma.Tables("ARTMAGA")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("Sede", dt.Rows(0)!xx_codmaga)
-        Assert.Equal(1, frm.grArma.Grid.Rows.Count)
+        Assert.Equal(2, frm.grArma.Grid.Rows.Count)
         Assert.False(frm.am_codmaga.Enabled)
         Assert.False(frm.tlbRecordDispVariante.Visible)
     End Sub
