@@ -86,7 +86,7 @@ CREATE TABLE artfasi (
     af_livmindb integer      NOT NULL DEFAULT 0,
     af_rrfence  integer      NOT NULL DEFAULT 0,
     af_fcorrlt  numeric(10,5) NOT NULL DEFAULT 0,
-    af_makebuy  varchar(1)   NOT NULL DEFAULT 'M',
+    af_makebuy  varchar(1)   NOT NULL DEFAULT ' ',
     af_codtcdc  integer      NOT NULL DEFAULT 0,
     af_coddica  varchar(20)  NOT NULL DEFAULT '',
     af_coddicv  varchar(20)  NOT NULL DEFAULT '',
@@ -96,6 +96,30 @@ CREATE TABLE artfasi (
 -- ==== Arma (FRMMGARMA) ====
 
 -- ==== Fasi (FRMMGFASI) ====
+-- Where an article uses a phase (TestPreCancella): minimal, replaced at merge
+CREATE TABLE artmaga (  -- minimal, replaced at merge
+    codditt     varchar(12)  NOT NULL,
+    am_codart   varchar(50)  NOT NULL,
+    am_codmaga  integer      NOT NULL DEFAULT 0,
+    am_fase     integer      NOT NULL DEFAULT 0
+);
+CREATE TABLE barcode (  -- minimal, replaced at merge
+    codditt     varchar(12)  NOT NULL,
+    bc_code     varchar(50)  NOT NULL,
+    bc_codart   varchar(50)  NOT NULL,
+    bc_fase     integer      NOT NULL DEFAULT 0
+);
+CREATE TABLE artpro (  -- minimal, replaced at merge
+    codditt     varchar(12)  NOT NULL,
+    ap_codart   varchar(50)  NOT NULL,
+    ap_magaz    integer      NOT NULL DEFAULT 0,
+    ap_fase     integer      NOT NULL DEFAULT 0
+);
+CREATE TABLE artprox (  -- minimal, replaced at merge
+    codditt     varchar(12)  NOT NULL,
+    apx_codart  varchar(50)  NOT NULL,
+    apx_fase    integer      NOT NULL DEFAULT 0
+);
 
 -- ==== Barc (FRMMGBARC) ====
 
