@@ -18,12 +18,31 @@ Namespace DevExpress.XtraGrid
         Public Property Name As String
     End Class
 
+    ''' <summary>
+    ''' The grid's table: before the current cell moves to another row, the view may keep the row
+    ''' (Mono raises no RowValidating, so the leave is asked here).
+    ''' </summary>
+    Friend Class GrigliaDati
+        Inherits DataGridView
+        Private ReadOnly _owner As GridControl
+
+        Public Sub New(ByVal owner As GridControl)
+            _owner = owner
+        End Sub
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            Dim v As GridView = TryCast(_owner.MainView, GridView)
+            If v IsNot Nothing AndAlso CurrentCell IsNot Nothing AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCell.RowIndex AndAlso Not v.LasciaRiga(CurrentCell.RowIndex) Then Return False
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
+    End Class
+
     Public Class GridControl
         Inherits UserControl
         Implements ISupportInitialize
 
         Public Const NewItemRowHandle As Integer = -2147483647
-        Public ReadOnly Grid As New DataGridView
+        Public ReadOnly Grid As DataGridView = New GrigliaDati(Me)
         Private _dataSource As Object
         Private _mainView As BaseView
 
@@ -328,7 +347,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If grid Is _grid OrElse grid Is Nothing Then Return
             _grid = grid
             AddHandler grid.Grid.CurrentCellChanged, AddressOf Grid_CurrentCellChanged
-            AddHandler grid.Grid.RowValidating, AddressOf Grid_RowValidating
             AddHandler grid.Grid.DataError, Sub(s, e) e.ThrowException = False
             RefreshColumns()
         End Sub
@@ -534,12 +552,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified OrElse dr.HasVersion(DataRowVersion.Proposed))
         End Function
 
-        Private Sub Grid_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If _building OrElse Not IsFocusedRowChanged() Then Return
-            Dim a As New RowAllowEventArgs(FocusedRowHandle, True)
+        ''' <summary>Whether the row at the handle may be left: a changed row raises BeforeLeaveRow.</summary>
+        Public Function LasciaRiga(ByVal rowHandle As Integer) As Boolean
+            If _building OrElse _grid Is Nothing Then Return True
+            CloseEditor()
+            Dim dr As DataRow = GetDataRow(rowHandle)
+            If Not (dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified OrElse dr.HasVersion(DataRowVersion.Proposed))) Then Return True
+            Dim a As New RowAllowEventArgs(rowHandle, True)
             OnBeforeLeaveRow(a)
-            If Not a.Allow Then e.Cancel = True
-        End Sub
+            Return a.Allow
+        End Function
 
         Protected Overridable Sub OnBeforeLeaveRow(ByVal e As RowAllowEventArgs)
             RaiseEvent BeforeLeaveRow(Me, e)
