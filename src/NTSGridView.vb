@@ -54,16 +54,7 @@ Public Class NTSGridView
     ''' <summary>Adds a row at the bottom and moves to it (to the named column, when given).</summary>
     Public Sub NTSNuovo(Optional ByVal strColonna As String = "")
         If Not NTSAllowInsert OrElse Binding Is Nothing Then Return
-        CloseEditor()
-        Binding.EndEdit()
-        If FocusedRowHandle >= 0 AndAlso Not LasciaRiga(FocusedRowHandle) Then Return
-        ' The new row becomes the current one before its edit is ended, so that it is the row
-        ' added (the BindingSource of Mono leaves the position where it was).
-        Dim oNuovo As Object = Binding.AddNew()
-        Binding.Position = Binding.IndexOf(oNuovo)
-        Binding.EndEdit()
-        If GridControl IsNot Nothing AndAlso GridControl.Grid.Rows.Count <> Binding.Count + If(GridControl.Grid.AllowUserToAddRows, 1, 0) Then Binding.ResetBindings(False)
-        FocusRow(Binding.Position)
+        AddNewRow()
         If strColonna <> "" Then FocusedColumn = Columns(strColonna)
     End Sub
 

@@ -32,9 +32,26 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             Dim v As GridView = TryCast(_owner.MainView, GridView)
-            If v IsNot Nothing AndAlso CurrentCell IsNot Nothing AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCell.RowIndex AndAlso Not v.LasciaRiga(CurrentCell.RowIndex) Then Return False
+            ' Clicking the new-item row adds a row there, as the view's new row.
+            If v IsNot Nothing AndAlso AllowUserToAddRows AndAlso rowIndex = NewRowIndex AndAlso CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso throughMouseClick Then
+                v.AddNewRow()
+                If CurrentCell Is Nothing OrElse CurrentCell.RowIndex <> rowIndex Then Return False
+            ElseIf v IsNot Nothing AndAlso CurrentCell IsNot Nothing AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCell.RowIndex Then
+                If Not v.LasciaRiga(CurrentCell.RowIndex) Then Return False
+            End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
+
+        ''' <summary>Typing in the new-item row adds a row there first, and edits that.</summary>
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            Dim v As GridView = TryCast(_owner.MainView, GridView)
+            If v IsNot Nothing AndAlso AllowUserToAddRows AndAlso e.RowIndex = NewRowIndex Then
+                e.Cancel = True
+                v.AddNewRow()
+                Return
+            End If
+            MyBase.OnCellBeginEdit(e)
+        End Sub
     End Class
 
     Public Class GridControl
@@ -551,6 +568,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim dr As DataRow = GetFocusedDataRow()
             Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified OrElse dr.HasVersion(DataRowVersion.Proposed))
         End Function
+
+        ''' <summary>
+        ''' Adds a row at the bottom and focuses it, once the changed row it leaves is let go. The new
+        ''' row is made the current one before its edit is ended, so that it is the one added (the
+        ''' BindingSource of Mono leaves the position where it was).
+        ''' </summary>
+        Public Sub AddNewRow()
+            If Binding Is Nothing Then Return
+            CloseEditor()
+            Binding.EndEdit()
+            If FocusedRowHandle >= 0 AndAlso Not LasciaRiga(FocusedRowHandle) Then Return
+            Dim oNuovo As Object = Binding.AddNew()
+            Binding.Position = Binding.IndexOf(oNuovo)
+            Binding.EndEdit()
+            ' The DataView of Mono reports the committed new row once more: the table is shown anew.
+            If _grid IsNot Nothing AndAlso _grid.Grid.Rows.Count <> Binding.Count + If(_grid.Grid.AllowUserToAddRows, 1, 0) Then Binding.ResetBindings(False)
+            FocusRow(Binding.Position)
+        End Sub
 
         ''' <summary>Whether the row at the handle may be left: a changed row raises BeforeLeaveRow.</summary>
         Public Function LasciaRiga(ByVal rowHandle As Integer) As Boolean
