@@ -86,7 +86,7 @@ CREATE TABLE artfasi (
     af_livmindb integer      NOT NULL DEFAULT 0,
     af_rrfence  integer      NOT NULL DEFAULT 0,
     af_fcorrlt  numeric(10,5) NOT NULL DEFAULT 0,
-    af_makebuy  varchar(1)   NOT NULL DEFAULT 'M',
+    af_makebuy  varchar(1)   NOT NULL DEFAULT ' ',
     af_codtcdc  integer      NOT NULL DEFAULT 0,
     af_coddica  varchar(20)  NOT NULL DEFAULT '',
     af_coddicv  varchar(20)  NOT NULL DEFAULT '',
@@ -121,7 +121,6 @@ CREATE TABLE artmaga (
 );
 
 -- ==== Fasi (FRMMGFASI) ====
-
 -- ==== Barc (FRMMGBARC) ====
 
 -- ==== Hlap, Depr, Lotc (FRMMGHLAP, FRMMGDEPR, FRMMGLOTC) ====
