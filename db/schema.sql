@@ -99,6 +99,32 @@ CREATE TABLE artfasi (
 
 -- ==== Barc (FRMMGBARC) ====
 
+-- Barcodes of the articles: a code belongs to one article of the company
+CREATE TABLE barcode (
+    codditt     varchar(12)  NOT NULL,
+    bc_code     varchar(255) NOT NULL,
+    bc_codart   varchar(50)  NOT NULL,
+    bc_unmis    varchar(3)   NOT NULL DEFAULT '',
+    bc_quant    numeric(18,3) NOT NULL DEFAULT 0,
+    bc_datins   timestamp,
+    bc_orins    integer      NOT NULL DEFAULT 0,
+    bc_datagg   timestamp,
+    bc_oragg    integer      NOT NULL DEFAULT 0,
+    bc_tipo     varchar(1)   NOT NULL DEFAULT 'E',
+    bc_tagl     varchar(10)  NOT NULL DEFAULT '',
+    bc_fase     integer      NOT NULL DEFAULT 0,
+    PRIMARY KEY (codditt, bc_code)
+);
+CREATE INDEX barcode_codart ON barcode (codditt, bc_codart);
+
+-- Units of measure (the Conf. column of the barcodes offers the article's units)
+CREATE TABLE tabumis (
+    codditt     varchar(12)  NOT NULL,
+    tb_codumis  varchar(3)   NOT NULL,
+    tb_desumis  varchar(40)  NOT NULL DEFAULT '',
+    PRIMARY KEY (codditt, tb_codumis)
+);
+
 -- ==== Hlap, Depr, Lotc (FRMMGHLAP, FRMMGDEPR, FRMMGLOTC) ====
 
 -- ==== Hlat (FRMMGHLAT, FRMMGHLAT_F) ====

@@ -79,4 +79,80 @@ Public Class CLE__MENU
     Public Function ModuliSupDittaDitt(ByVal strDitta As String) As Integer
         Return 0
     End Function
+
+    ''' <summary>The report jobs ReportPEInit opened: report, title, destination, selection formula, owner form.</summary>
+    Private ReadOnly dicReport As New Dictionary(Of Integer, Object())
+    Private nUltimoReport As Integer
+    ''' <summary>The printer the operator chose in the printer setup, for the session.</summary>
+    Public PrinterSettings As System.Drawing.Printing.PrinterSettings
+
+    ''' <summary>
+    ''' Opens the report strReport for the destination (0 preview, 1 print to the print folder) and
+    ''' returns its jobs as ss(0, i) job, ss(1, i) report, ss(2, i) the report's own selection formula
+    ''' (none here), for i from 1.
+    ''' </summary>
+    Public Function ReportPEInit(ByVal strDitta As String, ByVal oForm As Object, ByVal strProg As String, ByVal strSezione As String, ByVal strOpz As String, ByVal nOpz As Integer, ByVal nDestin As Integer, ByVal strReport As String, ByVal bOpz1 As Boolean, ByVal strTitolo As String, ByVal bOpz2 As Boolean) As Object
+        nUltimoReport += 1
+        dicReport(nUltimoReport) = New Object() {strReport, strTitolo, nDestin, "", oForm}
+        Dim ss(2, 1) As Object
+        ss(0, 1) = nUltimoReport
+        ss(1, 1) = strReport
+        ss(2, 1) = ""
+        Return ss
+    End Function
+
+    ''' <summary>Sets the selection formula of the job; 1 when done.</summary>
+    Public Function PESetSelectionFormula(ByVal nJob As Integer, ByVal strFormula As String) As Integer
+        If Not dicReport.ContainsKey(nJob) Then Return 0
+        dicReport(nJob)(3) = strFormula
+        Return 1
+    End Function
+
+    Private Shared ReadOnly rxTermine As New System.Text.RegularExpressions.Regex("\{(\w+)\.(\w+)\}\s*(=|<>|>=|<=|>|<)\s*('(?:[^']|'')*'|-?\d+(?:\.\d+)?)")
+
+    ''' <summary>
+    ''' Prints the job: its selection formula ({TABLE.col} = 'value' And ..., with parentheses) becomes
+    ''' a parameterised query of the table, whose rows the report engine lists. 1 when printed.
+    ''' </summary>
+    Public Function ReportPEVai(ByVal nJob As Integer) As Integer
+        If Not dicReport.ContainsKey(nJob) Then Return 0
+        Dim job() As Object = dicReport(nJob)
+        dicReport.Remove(nJob)
+        Dim strFormula As String = NTSCStr(job(3))
+        Dim strTabella As String = ""
+        Dim valori As New List(Of Object)
+        Dim bValida As Boolean = True
+        Dim strWhere As String = rxTermine.Replace(strFormula, Function(m)
+                                                                    If strTabella = "" Then strTabella = m.Groups(1).Value
+                                                                    If Not String.Equals(strTabella, m.Groups(1).Value, StringComparison.OrdinalIgnoreCase) Then bValida = False
+                                                                    Dim strVal As String = m.Groups(4).Value
+                                                                    If strVal.StartsWith("'") Then
+                                                                        valori.Add(strVal.Substring(1, strVal.Length - 2).Replace("''", "'"))
+                                                                    Else
+                                                                        valori.Add(Decimal.Parse(strVal, Globalization.CultureInfo.InvariantCulture))
+                                                                    End If
+                                                                    Return m.Groups(2).Value.ToLower & " " & m.Groups(3).Value & " @p" & (valori.Count - 1)
+                                                                End Function)
+        Dim strResto As String = System.Text.RegularExpressions.Regex.Replace(strWhere, "\w+ (=|<>|>=|<=|>|<) @p\d+|(?i:\band\b)|[()\s]", "")
+        If strTabella = "" OrElse Not bValida OrElse strResto <> "" Then
+            App.MsgBoxErr(App.Tr(Nothing, 0, "Formula di selezione non gestita dalla stampa: " & strFormula))
+            Return 0
+        End If
+        strWhere = System.Text.RegularExpressions.Regex.Replace(strWhere, "(?i)\band\b", "AND")
+        Dim dtt As DataTable = oCleComm.ApriTabella("SELECT * FROM " & strTabella.ToLower & " WHERE " & strWhere, valori.ToArray())
+        Crpe.PrintEngine.Stampa(NTSCStr(job(0)), NTSCStr(job(1)), strFormula, CInt(job(2)), dtt, App.PrintDir, TryCast(job(4), Form), Nothing)
+        Return 1
+    End Function
+
+    ''' <summary>The printer setup: the system's print dialog; the choice is kept for the session.</summary>
+    Public Sub ReportImposta(ByVal oForm As Object)
+        Try
+            Using dlg As New PrintDialog
+                dlg.PrinterSettings = If(PrinterSettings, New System.Drawing.Printing.PrinterSettings)
+                If dlg.ShowDialog(TryCast(oForm, IWin32Window)) = DialogResult.OK Then PrinterSettings = dlg.PrinterSettings
+            End Using
+        Catch ex As Exception
+            App.MsgBoxErr(App.Tr(Nothing, 0, "Impostazione della stampante non riuscita: " & ex.Message))
+        End Try
+    End Sub
 End Class

@@ -355,9 +355,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _building = True
             Try
                 Dim g As DataGridView = _grid.Grid
+                Dim vis As List(Of GridColumn) = Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
+                ' The same columns shown: only their caption, editing and format change (no rebuild,
+                ' which would move the current cell while the grid may be moving it).
+                If g.Columns.Count = vis.Count AndAlso vis.Select(Function(c, i) g.Columns(i).Name = c.Name AndAlso TypeOf g.Columns(i) Is DataGridViewComboBoxColumn = (c.ComboSource IsNot Nothing)).All(Function(b) b) Then
+                    For i As Integer = 0 To vis.Count - 1
+                        g.Columns(i).HeaderText = vis(i).Caption
+                        g.Columns(i).ReadOnly = Not (_enabled AndAlso vis(i).CanEdit)
+                        g.Columns(i).DefaultCellStyle.Format = vis(i).DisplayFormat
+                    Next
+                    g.AllowUserToAddRows = _enabled AndAlso AllowNewItemRow
+                    Return
+                End If
                 Dim cur As String = If(g.CurrentCell Is Nothing, Nothing, g.Columns(g.CurrentCell.ColumnIndex).Name)
                 g.Columns.Clear()
-                For Each c As GridColumn In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
+                For Each c As GridColumn In vis
                     Dim dc As DataGridViewColumn
                     If c.ComboSource IsNot Nothing Then
                         Dim cb As New DataGridViewComboBoxColumn
