@@ -8,6 +8,7 @@ Public Class NTSGridView
     Inherits DevExpress.XtraGrid.Views.Grid.GridView
 
     Private oMenu As CLE__MENU
+    Private bSuRigaNuova As Boolean
     Public Property NTSAllowInsert As Boolean = True
     Public Property NTSAllowUpdate As Boolean = True
     Public Property NTSAllowDelete As Boolean = True
@@ -46,7 +47,7 @@ Public Class NTSGridView
 
     Public Function NTSGetCurrentDataRow() As DataRow
         Dim bs As BindingSource = Binding
-        If bs Is Nothing OrElse bs.Position < 0 OrElse FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle Then Return Nothing
+        If bSuRigaNuova OrElse bs Is Nothing OrElse bs.Position < 0 OrElse FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle Then Return Nothing
         Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
         Return If(drv Is Nothing, Nothing, drv.Row)
     End Function
@@ -56,9 +57,24 @@ Public Class NTSGridView
         If Not NTSAllowInsert OrElse Binding Is Nothing Then Return
         CloseEditor()
         Binding.EndEdit()
-        Binding.AddNew()
+        ' As in the grid, the focus first passes the new-item row, where there is no data row yet.
+        bSuRigaNuova = True
+        Try
+            RaiseEvent NTSFocusedRowChanged(Me, New FocusedRowChangedEventArgs(FocusedRowHandle, DevExpress.XtraGrid.GridControl.NewItemRowHandle))
+        Finally
+            bSuRigaNuova = False
+        End Try
+        ' The grid leaves its current cell while the row is added (else it moves back to it).
+        Dim g As DataGridView = GridControl.Grid
+        g.CurrentCell = Nothing
+        Dim drv As DataRowView = TryCast(Binding.AddNew(), DataRowView)
+        If drv IsNot Nothing Then drv.EndEdit()
         Binding.EndEdit()
-        FocusRow(Binding.Position)
+        Dim nPos As Integer = Binding.Position
+        For i As Integer = 0 To Binding.Count - 1
+            If drv IsNot Nothing AndAlso TryCast(Binding(i), DataRowView)?.Row Is drv.Row Then nPos = i
+        Next
+        FocusRow(nPos)
         If strColonna <> "" Then FocusedColumn = Columns(strColonna)
     End Sub
 

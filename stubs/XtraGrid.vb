@@ -364,7 +364,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         g.Columns(i).ReadOnly = Not (_enabled AndAlso vis(i).CanEdit)
                         g.Columns(i).DefaultCellStyle.Format = vis(i).DisplayFormat
                     Next
-                    g.AllowUserToAddRows = _enabled AndAlso AllowNewItemRow
                     Return
                 End If
                 Dim cur As String = If(g.CurrentCell Is Nothing, Nothing, g.Columns(g.CurrentCell.ColumnIndex).Name)
@@ -391,7 +390,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     dc.SortMode = DataGridViewColumnSortMode.NotSortable
                     g.Columns.Add(dc)
                 Next
-                g.AllowUserToAddRows = _enabled AndAlso AllowNewItemRow
+                ' The new-item row is not the grid's own (Mono's grid begins rows there when the list
+                ' changes, and loses its place when the list empties): new rows come from the view.
+                g.AllowUserToAddRows = False
                 g.AllowUserToDeleteRows = False
                 If cur IsNot Nothing AndAlso g.Columns.Contains(cur) AndAlso g.CurrentCell IsNot Nothing Then
                     Try
@@ -477,13 +478,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Public Sub SetFocusedRowCellValue(ByVal column As GridColumn, ByVal value As Object)
-            CloseEditor()
+            If _grid Is Nothing Then Return
+            If _grid.Grid.IsCurrentCellInEditMode Then _grid.Grid.EndEdit()
             Dim bs As BindingSource = Binding
             If bs Is Nothing Then Return
             If FocusedRowHandle = GridControl.NewItemRowHandle OrElse bs.Current Is Nothing Then bs.AddNew()
             Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
             If drv Is Nothing Then Return
             drv(column.FieldName) = If(value, DBNull.Value)
+            If drv.IsNew Then bs.EndEdit()
             _grid.Grid.InvalidateRow(Math.Max(0, bs.Position))
         End Sub
 
@@ -492,7 +495,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid Is Nothing Then Return
             Dim g As DataGridView = _grid.Grid
             If position < 0 OrElse position >= g.Rows.Count Then Return
-            Dim col As Integer = If(g.CurrentCell Is Nothing, g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, g.CurrentCell.ColumnIndex)
+            ' Leaving a changed row asks first, as a click on another row does.
+            If position <> FocusedRowHandle AndAlso IsFocusedRowChanged() Then
+                Dim a As New RowAllowEventArgs(FocusedRowHandle, True)
+                OnBeforeLeaveRow(a)
+                If Not a.Allow Then Return
+            End If
+            Dim col As Integer = If(g.CurrentCell Is Nothing, If(g.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Visible)?.Index, -1), g.CurrentCell.ColumnIndex)
             If col < 0 Then Return
             g.CurrentCell = g.Rows(position).Cells(col)
             RaiseFocusEvents()
