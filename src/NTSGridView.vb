@@ -57,7 +57,13 @@ Public Class NTSGridView
         If Not NTSAllowInsert OrElse Binding Is Nothing Then Return
         CloseEditor()
         Binding.EndEdit()
-        ' As in the grid, the focus first passes the new-item row, where there is no data row yet.
+        ' As in the grid, a changed row is left first (its handler may keep it), then the focus passes
+        ' the new-item row, where there is no data row yet.
+        If IsFocusedRowChanged() Then
+            Dim a As New RowAllowEventArgs(FocusedRowHandle, True)
+            OnBeforeLeaveRow(a)
+            If Not a.Allow Then Return
+        End If
         bSuRigaNuova = True
         Try
             RaiseEvent NTSFocusedRowChanged(Me, New FocusedRowChangedEventArgs(FocusedRowHandle, DevExpress.XtraGrid.GridControl.NewItemRowHandle))
@@ -70,6 +76,7 @@ Public Class NTSGridView
         Dim drv As DataRowView = TryCast(Binding.AddNew(), DataRowView)
         If drv IsNot Nothing Then drv.EndEdit()
         Binding.EndEdit()
+        Binding.ResetBindings(False)
         Dim nPos As Integer = Binding.Position
         For i As Integer = 0 To Binding.Count - 1
             If drv IsNot Nothing AndAlso TryCast(Binding(i), DataRowView)?.Row Is drv.Row Then nPos = i

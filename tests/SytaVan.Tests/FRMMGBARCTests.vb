@@ -107,6 +107,12 @@ Public Class FRMMGBARCTests
         frm.grvBarc.SetFocusedRowCellValue(frm.bc_quant, 4D)
         frm.grvBarc.FocusRow(1)
         Assert.Equal(4D, CDec(oApp.Sql("SELECT bc_quant FROM barcode WHERE bc_code = '111'").Rows(0)!bc_quant))
+        ' a new row leaves the changed one first, and is not saved with it
+        frm.grvBarc.SetFocusedRowCellValue(frm.bc_quant, 7D)
+        frm.tlbNuovo.PerformClick()
+        Assert.Equal(7D, CDec(oApp.Sql("SELECT bc_quant FROM barcode WHERE bc_code = '222'").Rows(0)!bc_quant))
+        Assert.Equal({"111", "222"}, Codici())
+        Assert.True(frm.bc_code.Enabled)
     End Sub
 
     <Fact>
