@@ -48,6 +48,7 @@ Namespace Crpe
                 Dim txt As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9), .Text = strTesto.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf)}
                 frm.Controls.Add(txt)
                 frm.Show(oOwner)
+                txt.Select(0, 0)
                 frmAnteprima = frm
                 Return ""
             End If
