@@ -74,7 +74,7 @@ Public Class FRM__CHIL
             Next
             If TypeOf c Is NTSGrid Then
                 Dim g As NTSGrid = CType(c, NTSGrid)
-                If TypeOf g.MainView Is NTSGridView Then CType(g.MainView, NTSGridView).CloseEditor()
+                If TypeOf g.MainView Is NTSGridView Then CType(g.MainView, NTSGridView).UpdateCurrentRow()
                 If TypeOf g.DataSource Is BindingSource Then CType(g.DataSource, BindingSource).EndEdit()
             End If
         Next

@@ -284,6 +284,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _building As Boolean
         Private _riga As Integer = -1
         Private _nuova As DataRow
+        Private _nuovaToccata As Boolean
 
         Public Property ActiveFilterEnabled As Boolean
         Public Property CustomizationFormBounds As Rectangle
@@ -521,6 +522,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     _nuova = drv.Row
                     nRiga = _bs.IndexOf(drv)
                 End If
+                If drv.Row Is _nuova Then _nuovaToccata = True
                 Dim dc As DataColumn = drv.Row.Table.Columns(c.FieldName)
                 If dc Is Nothing Then Return
                 If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v).Trim = "" AndAlso dc.DataType IsNot GetType(String)) Then
@@ -622,14 +624,52 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ScriviCella(_riga, column, value)
         End Sub
 
-        ''' <summary>Moves the focus to the new-item row at the bottom (to the column, when given).</summary>
+        ''' <summary>
+        ''' Moves the focus to the new-item row at the bottom (to the column, when given), then adds its
+        ''' row with the source's defaults. A new row left untouched is dropped.
+        ''' </summary>
         Public Sub FocusNewItemRow(Optional ByVal column As GridColumn = Nothing)
             If _grid Is Nothing OrElse RigaNuovoElemento < 0 Then Return
             CloseEditor()
-            If _riga <> RigaNuovoElemento AndAlso Not LasciaRiga() Then Return
+            If Not LasciaRiga() Then Return
+            ScartaNuovaIntatta()
             _nuova = Nothing
-            SpostaCella(RigaNuovoElemento, If(column Is Nothing OrElse Not _grid.Grid.Columns.Contains(column.Name), -1, _grid.Grid.Columns(column.Name).Index))
+            Dim nCol As Integer = If(column Is Nothing OrElse Not _grid.Grid.Columns.Contains(column.Name), -1, _grid.Grid.Columns(column.Name).Index)
+            SpostaCella(RigaNuovoElemento, nCol)
             RaiseFocusEvents()
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                Dim drv As DataRowView = CType(_bs.AddNew(), DataRowView)
+                drv.EndEdit()
+                _nuova = drv.Row
+                _nuovaToccata = False
+                _riga = _bs.IndexOf(drv)
+                If _bs.Position <> _riga Then _bs.Position = _riga
+            Finally
+                _building = b
+            End Try
+            AggiornaRighe()
+            SpostaCella(_riga, nCol)
+        End Sub
+
+        ''' <summary>Closes the editor; a new row that was never given a value is dropped.</summary>
+        Public Sub UpdateCurrentRow()
+            CloseEditor()
+            ScartaNuovaIntatta()
+        End Sub
+
+        Private Sub ScartaNuovaIntatta()
+            If _nuova Is Nothing OrElse _nuovaToccata OrElse _nuova.RowState <> DataRowState.Added Then Return
+            Dim b As Boolean = _building
+            _building = True
+            Try
+                _nuova.Delete()
+                _nuova = Nothing
+            Finally
+                _building = b
+            End Try
+            AggiornaRighe()
         End Sub
 
         ''' <summary>Moves the focus to the row at the position of the bound rows, when the row left allows it.</summary>
@@ -637,6 +677,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid Is Nothing OrElse position < 0 OrElse position >= _grid.Grid.RowCount OrElse position = _riga Then Return
             CloseEditor()
             If Not LasciaRiga() Then Return
+            If _nuova IsNot Nothing AndAlso Not _nuovaToccata AndAlso position > _bs.IndexOf(_bs.Cast(Of DataRowView).FirstOrDefault(Function(v) v.Row Is _nuova)) Then position -= 1
+            ScartaNuovaIntatta()
             _nuova = Nothing
             SpostaCella(position, -1)
             RaiseFocusEvents()
@@ -652,6 +694,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     _grid.BeginInvoke(New MethodInvoker(Sub() SpostaCella(_riga, nCol)))
                     Return
                 End If
+                If _nuova IsNot Nothing AndAlso Not _nuovaToccata AndAlso nRiga > _riga Then nRiga -= 1
+                ScartaNuovaIntatta()
                 _nuova = Nothing
                 SpostaCella(nRiga, nCol)
             End If
@@ -684,6 +728,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>True when the focused row has changes not yet written.</summary>
         Public Function IsFocusedRowChanged() As Boolean
             Dim dr As DataRow = GetFocusedDataRow()
+            If dr IsNot Nothing AndAlso dr Is _nuova AndAlso Not _nuovaToccata Then Return False
             Return dr IsNot Nothing AndAlso (dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Modified)
         End Function
 

@@ -69,10 +69,14 @@ Public Class FRMMGFASITests
         oApp.Sql("INSERT INTO artfasi (codditt, af_codart, af_fase) VALUES ('PROVA', 'FAS1', 7), ('PROVA', 'ALTRO', 30)")
         frm.tlbNuovo.PerformClick()
         Assert.Equal(8, CInt(frm.grvFasi.NTSGetCurrentDataRow()!af_fase))
-        ' Leaving the new row for another new one saves it first.
+        ' Leaving the new row for another new one saves it first; one left untouched is dropped.
+        frm.grvFasi.SetFocusedRowCellValue(frm.af_descr, "Lavaggio")
         frm.tlbNuovo.PerformClick()
         Assert.Equal(9, CInt(frm.grvFasi.NTSGetCurrentDataRow()!af_fase))
-        Assert.Equal("", Descr(8))
+        Assert.Equal("Lavaggio", Descr(8))
+        frm.tlbEsci.PerformClick()
+        Assert.False(frm.Visible)
+        Assert.Equal(0, oApp.Sql("SELECT * FROM artfasi WHERE af_codart = 'FAS1' AND af_fase = 9").Rows.Count)
     End Sub
 
     <Fact>
@@ -245,7 +249,7 @@ Public Class FRMMGFASITests
         ' The button sends F1 to the active window (under X11 only a window manager says which it
         ' is); the key then reaches the form's key handling.
         frm.tlbGuida.PerformClick()
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.F1)})
+        frm.PreProcessMessage(Message.Create(frm.grFasi.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero))
         Assert.True(oApp.Detto("Guida non disponibile"))
         Assert.True(oApp.Detto("FRMMGFASI.html"))
     End Sub
