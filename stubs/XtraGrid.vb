@@ -443,13 +443,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 Dim g As DataGridView = _grid.Grid
                 For Each c As GridColumn In Columns
-                    Dim dc As DataGridViewColumn = If(g.Columns.Contains(c.Name), g.Columns(c.Name), Nothing)
+                    Dim dc As DataGridViewColumn = ColonnaGriglia(c)
                     If dc Is Nothing Then
-                        dc = New DataGridViewTextBoxColumn
-                        dc.Name = c.Name
-                        dc.SortMode = DataGridViewColumnSortMode.NotSortable
+                        dc = New DataGridViewTextBoxColumn With {.Tag = c, .SortMode = DataGridViewColumnSortMode.NotSortable}
                         g.Columns.Add(dc)
                     End If
+                    If dc.Name <> c.Name Then dc.Name = c.Name
                     If c.MaxLength > 0 Then CType(dc, DataGridViewTextBoxColumn).MaxInputLength = c.MaxLength
                     If dc.HeaderText <> c.Caption Then dc.HeaderText = c.Caption
                     If dc.ReadOnly = (_enabled AndAlso c.CanEdit) Then dc.ReadOnly = Not dc.ReadOnly
@@ -457,8 +456,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If dc.Visible <> c.Visible Then dc.Visible = c.Visible
                 Next
                 Dim n As Integer = 0
-                For Each c As GridColumn In Columns.Where(Function(x) x.Visible).OrderBy(Function(x) If(x.VisibleIndex < 0, Integer.MaxValue, x.VisibleIndex)).ToList()
-                    If g.Columns(c.Name).DisplayIndex <> n Then g.Columns(c.Name).DisplayIndex = n
+                For Each c As GridColumn In Columns.OrderBy(Function(x) If(x.Visible AndAlso x.VisibleIndex >= 0, x.VisibleIndex, Integer.MaxValue)).ToList()
+                    If ColonnaGriglia(c).DisplayIndex <> n Then ColonnaGriglia(c).DisplayIndex = n
                     n += 1
                 Next
             Finally
@@ -468,7 +467,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Function Colonna(ByVal nCol As Integer) As GridColumn
-            Return Columns(_grid.Grid.Columns(nCol).Name)
+            Return CType(_grid.Grid.Columns(nCol).Tag, GridColumn)
+        End Function
+
+        ''' <summary>The grid's column that shows the view column (Nothing before the view is on a grid).</summary>
+        Private Function ColonnaGriglia(ByVal c As GridColumn) As DataGridViewColumn
+            If _grid Is Nothing OrElse c Is Nothing Then Return Nothing
+            Return _grid.Grid.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(x) x.Tag Is c)
         End Function
 
         Private Function RigaVista(ByVal nRiga As Integer) As DataRowView
@@ -559,12 +564,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return Colonna(_grid.Grid.CurrentCell.ColumnIndex)
             End Get
             Set(value As GridColumn)
-                If _grid Is Nothing OrElse value Is Nothing OrElse Not _grid.Grid.Columns.Contains(value.Name) Then Return
+                If ColonnaGriglia(value) Is Nothing Then Return
                 If _riga < 0 Then
                     _prevCol = value
                     Return
                 End If
-                SpostaCella(_riga, _grid.Grid.Columns(value.Name).Index)
+                SpostaCella(_riga, ColonnaGriglia(value).Index)
                 RaiseFocusEvents()
             End Set
         End Property
@@ -634,7 +639,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Not LasciaRiga() Then Return
             ScartaNuovaIntatta()
             _nuova = Nothing
-            Dim nCol As Integer = If(column Is Nothing OrElse Not _grid.Grid.Columns.Contains(column.Name), -1, _grid.Grid.Columns(column.Name).Index)
+            Dim nCol As Integer = If(ColonnaGriglia(column) Is Nothing, -1, ColonnaGriglia(column).Index)
             SpostaCella(RigaNuovoElemento, nCol)
             RaiseFocusEvents()
             Dim b As Boolean = _building
