@@ -6,25 +6,31 @@ Public Module AVVIO
 
     Public Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
-        Dim oApp As New CLE__APP
+        Dim frm As Form = Avvia(New CLE__APP, args)
+        If frm IsNot Nothing Then Application.Run(frm)
+    End Sub
+
+    ''' <summary>Opens the form the command line names; Nothing, after a message, when it can't.</summary>
+    Public Function Avvia(ByVal oApp As CLE__APP, ByVal args() As String) As Form
         If args.Length = 0 Then
             oApp.MsgBoxErr("Uso: SytaVan FORMNAME [Ditta=...] [strPar1=...] [dPar1=...] [bPar1=...]")
-            Return
+            Return Nothing
         End If
         Dim oParam As New CLE__CLDP With {.Ditta = oApp.Ditta}
         For Each a As String In args.Skip(1)
             Dim i As Integer = a.IndexOf("="c)
-            If i < 0 Then Continue For
-            Dim f As Reflection.FieldInfo = GetType(CLE__CLDP).GetField(a.Substring(0, i), Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+            Dim f As Reflection.FieldInfo = If(i < 0, Nothing, GetType(CLE__CLDP).GetField(a.Substring(0, i), Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase))
             If f Is Nothing Then
                 oApp.MsgBoxErr("Parametro sconosciuto: " & a)
-                Return
+                Return Nothing
             End If
             Dim v As String = a.Substring(i + 1)
             If f.FieldType Is GetType(Boolean) Then
-                f.SetValue(oParam, v = "1" OrElse v.Equals("true", StringComparison.OrdinalIgnoreCase) OrElse v = "-1")
+                f.SetValue(oParam, v = "1" OrElse v = "-1" OrElse v.Equals("true", StringComparison.OrdinalIgnoreCase))
+            ElseIf f.FieldType Is GetType(Decimal) Then
+                f.SetValue(oParam, NTSCDec(v))
             Else
-                f.SetValue(oParam, Convert.ChangeType(If(f.FieldType Is GetType(Decimal), CObj(NTSCDec(v)), v), f.FieldType))
+                f.SetValue(oParam, v)
             End If
         Next
         oApp.Ditta = oParam.Ditta
@@ -32,11 +38,9 @@ Public Module AVVIO
             oApp.ApriConnessione().Dispose()
         Catch ex As Exception
             oApp.MsgBoxErr("Connessione al database non riuscita: " & ex.Message)
-            Return
+            Return Nothing
         End Try
-        Dim oMenu As New CLE__MENU(oApp)
-        Dim frm As Form = oMenu.RunChild("SytaVan", args(0), "", oParam.Ditta, "", "", oParam, oParam.strParam, True, True)
-        If frm IsNot Nothing Then Application.Run(frm)
-    End Sub
+        Return New CLE__MENU(oApp).RunChild("SytaVan", args(0), "", oParam.Ditta, "", "", oParam, oParam.strParam, True, True)
+    End Function
 
 End Module
