@@ -117,6 +117,15 @@ Public Class NTSGridView
         RaiseFocusEvents()
     End Sub
 
+    ''' <summary>A number typed out of the column's range is refused with a message.</summary>
+    Protected Overrides Function ValoreAmmesso(ByVal column As DevExpress.XtraGrid.Columns.GridColumn, ByVal value As Object) As Boolean
+        Dim c As NTSGridColumn = TryCast(column, NTSGridColumn)
+        Dim d As Decimal
+        If c Is Nothing OrElse value Is Nothing OrElse Not Decimal.TryParse(value.ToString, d) OrElse (d >= c.dMin AndAlso d <= c.dMax) Then Return True
+        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il valore di '" & c.Caption & "' deve essere compreso tra " & c.dMin & " e " & c.dMax & "."))
+        Return False
+    End Function
+
     Protected Overrides Sub OnBeforeLeaveRow(ByVal e As RowAllowEventArgs)
         MyBase.OnBeforeLeaveRow(e)
         RaiseEvent NTSBeforeRowUpdate(Me, e)

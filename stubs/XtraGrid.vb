@@ -511,8 +511,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If dr(c.ComboDisplayMember).ToString() = v.ToString() Then v = dr(c.ComboValueMember)
                 Next
             End If
-            ScriviCella(e.RowIndex, c, v)
+            If ValoreAmmesso(c, v) Then ScriviCella(e.RowIndex, c, v)
         End Sub
+
+        ''' <summary>Whether a value typed in the column may go into the row.</summary>
+        Protected Overridable Function ValoreAmmesso(ByVal column As GridColumn, ByVal value As Object) As Boolean
+            Return True
+        End Function
 
         ''' <summary>Writes a value typed or set into the row (on the new-item row, the row is added first).</summary>
         Private Sub ScriviCella(ByVal nRiga As Integer, ByVal c As GridColumn, ByVal v As Object)

@@ -107,6 +107,20 @@ Public Class FRMMGARMATests
     End Sub
 
     <Fact>
+    Public Sub Digitato_FuoriIntervalloRifiutato()
+        Dim frm As FRMMGARMA = Apri()
+        Dim g As DataGridView = frm.grArma.Grid
+        For Each strValore As String In {"1000", "12"}
+            frm.grvArma.FocusedColumn = frm.am_ggragg
+            g.BeginEdit(True)
+            g.EditingControl.Text = strValore
+            g.EndEdit()
+        Next
+        Assert.True(oApp.Detto("'Giorni Raggr.' deve essere compreso tra 0 e 999"))
+        Assert.Equal(12, frm.dsArma.Tables("ARTMAGA").Rows(0)!am_ggragg)
+    End Sub
+
+    <Fact>
     Public Sub PoliticaSenzaScortaMinima_Avvisa()
         Dim frm As FRMMGARMA = Apri()
         frm.grvArma.SetFocusedRowCellValue(frm.am_polriord, "M")
