@@ -64,7 +64,7 @@ Public Class NTSGridView
         End Set
     End Property
 
-    ''' <summary>The focused row: Nothing on the new-item row until it has a value.</summary>
+    ''' <summary>The focused row (the new one on the new-item row, once Nuovo or a value added it).</summary>
     Public Function NTSGetCurrentDataRow() As DataRow
         Return GetFocusedDataRow()
     End Function

@@ -579,7 +579,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
-        ''' <summary>The row at the handle; on the new-item row, its row once a value was given.</summary>
+        ''' <summary>The row at the handle; on the new-item row, its row once it was added.</summary>
         Public Function GetDataRow(ByVal rowHandle As Integer) As DataRow
             If rowHandle = GridControl.NewItemRowHandle Then Return _nuova
             Dim drv As DataRowView = RigaVista(rowHandle)
