@@ -88,7 +88,8 @@ Public Module CLN__STD
         Return "(" & strFormula & ") And (" & strSelezione & ")"
     End Function
 
-    Private Iterator Function Controlli(ByVal ctrl As Control) As IEnumerable(Of Control)
+    ''' <summary>Every control inside ctrl, at any depth.</summary>
+    Friend Iterator Function Controlli(ByVal ctrl As Control) As IEnumerable(Of Control)
         For Each c As Control In ctrl.Controls
             Yield c
             For Each cc As Control In Controlli(c)

@@ -66,7 +66,6 @@ Public Class FRM__CHIL
 
     ''' <summary>Writes what the last control holds into its data: editors, bindings, grid rows.</summary>
     Public Sub ValidaLastControl()
-        Validate()
         For Each c As Control In Controlli(Me)
             For Each b As Binding In c.DataBindings
                 b.WriteValue()
@@ -79,15 +78,6 @@ Public Class FRM__CHIL
             End If
         Next
     End Sub
-
-    Private Iterator Function Controlli(ByVal ctrl As Control) As IEnumerable(Of Control)
-        For Each c As Control In ctrl.Controls
-            Yield c
-            For Each cc As Control In Controlli(c)
-                Yield cc
-            Next
-        Next
-    End Function
 
     ''' <summary>The operator's rules on the controls: none are configured here.</summary>
     Public Sub GctlSetRoules()
