@@ -277,4 +277,23 @@ Public Class FRMMGBARCTests
         Assert.Equal(20, CInt(dr!bc_fase))
         Assert.Equal("Montaggio", dr!xx_fase)
     End Sub
+
+    <Fact>
+    Public Sub ImpostaStampante_ApreLaSceltaDellaStampante()
+        Dim frm As FRMMGBARC = Apri()
+        Dim strVisto As String = ""
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x IsNot frm AndAlso x.Visible AndAlso x.Modal)
+                                 If f Is Nothing Then Return
+                                 tmr.Stop()
+                                 strVisto = f.Text
+                                 f.Close()
+                             End Sub
+        tmr.Start()
+        frm.tlbImpostaStampante.PerformClick()
+        tmr.Stop()
+        Assert.NotEqual("", strVisto)
+        Assert.Empty(oApp.Messaggi)
+    End Sub
 End Class
