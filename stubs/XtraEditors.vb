@@ -44,7 +44,7 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Buttons As New EditorButtonCollection
         Public Property Caption As String
             Get
-                Return If(Owner Is Nothing, CaptionOwner?.Text, Owner.Text)
+                Return CaptionOwner?.Text
             End Get
             Set(value As String)
                 If CaptionOwner IsNot Nothing Then CaptionOwner.Text = value
