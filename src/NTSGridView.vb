@@ -126,6 +126,10 @@ Public Class NTSGridView
         Return False
     End Function
 
+    Protected Overrides Sub ValoreNonValido(ByVal column As DevExpress.XtraGrid.Columns.GridColumn)
+        oApp.MsgBoxErr(oApp.Tr(Me, 0, "Il valore di '" & column.Caption & "' non è valido."))
+    End Sub
+
     Protected Overrides Sub OnBeforeLeaveRow(ByVal e As RowAllowEventArgs)
         MyBase.OnBeforeLeaveRow(e)
         RaiseEvent NTSBeforeRowUpdate(Me, e)

@@ -10,7 +10,23 @@ Public Class NTSTextBox
 
     Public Sub NTSBind(ByVal dcSource As BindingSource, ByVal strColumn As String) Implements INTSDbControl.NTSBind
         Dim b As Binding = DataBindings.Add("Text", dcSource, strColumn, True, DataSourceUpdateMode.OnValidation, "", NTSFormat)
-        ' Mono does not turn an emptied field into a null (a date would become 01/01/0001).
-        AddHandler b.Parse, Sub(s, e) If TypeOf e.Value Is String AndAlso CStr(e.Value).Trim = "" Then e.Value = DBNull.Value
+        AddHandler b.Parse, Sub(s, e) e.Value = Leggi(b, e)
     End Sub
+
+    ''' <summary>
+    ''' What the field shows, read back in the current culture (numbers with their group separators):
+    ''' an emptied field is null, and text that can't be read is given up for the last value.
+    ''' </summary>
+    Private Function Leggi(ByVal b As Binding, ByVal e As ConvertEventArgs) As Object
+        Dim strTesto As String = NTSCStr(e.Value).Trim
+        If strTesto = "" Then Return DBNull.Value
+        Try
+            If e.DesiredType Is GetType(String) Then Return e.Value
+            If e.DesiredType Is GetType(DateTime) Then Return DateTime.Parse(strTesto)
+            Return Convert.ChangeType(Decimal.Parse(strTesto, Globalization.NumberStyles.Number), e.DesiredType)
+        Catch ex As Exception
+            BeginInvoke(New MethodInvoker(AddressOf b.ReadValue))
+            Return CType(b.BindingManagerBase.Current, DataRowView)(b.BindingMemberInfo.BindingField)
+        End Try
+    End Function
 End Class

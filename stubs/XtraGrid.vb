@@ -445,7 +445,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 For Each c As GridColumn In Columns
                     Dim dc As DataGridViewColumn = ColonnaGriglia(c)
                     If dc Is Nothing Then
-                        dc = New DataGridViewTextBoxColumn With {.Tag = c, .SortMode = DataGridViewColumnSortMode.NotSortable}
+                        dc = New DataGridViewTextBoxColumn With {.Tag = c, .SortMode = DataGridViewColumnSortMode.NotSortable, .CellTemplate = New CellaTesto}
                         g.Columns.Add(dc)
                     End If
                     If dc.Name <> c.Name Then dc.Name = c.Name
@@ -502,6 +502,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Next
         End Sub
 
+        ''' <summary>The text typed goes into the row as its column's data; text that can't be read is refused.</summary>
         Private Sub Grid_CellValuePushed(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs)
             Dim c As GridColumn = Colonna(e.ColumnIndex)
             If c Is Nothing Then Return
@@ -511,12 +512,40 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If dr(c.ComboDisplayMember).ToString() = v.ToString() Then v = dr(c.ComboValueMember)
                 Next
             End If
+            Try
+                v = Converti(c, v)
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException OrElse TypeOf ex Is InvalidCastException
+                ValoreNonValido(c)
+                Return
+            End Try
             If ValoreAmmesso(c, v) Then ScriviCella(e.RowIndex, c, v)
         End Sub
+
+        ''' <summary>A cell that hands on the text typed as it is: the view reads it as its column's data.</summary>
+        Private Class CellaTesto
+            Inherits DataGridViewTextBoxCell
+            Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+                Return formattedValue
+            End Function
+        End Class
 
         ''' <summary>Whether a value typed in the column may go into the row.</summary>
         Protected Overridable Function ValoreAmmesso(ByVal column As GridColumn, ByVal value As Object) As Boolean
             Return True
+        End Function
+
+        ''' <summary>Text typed in the column can't be read as its data: the cell keeps its value.</summary>
+        Protected Overridable Sub ValoreNonValido(ByVal column As GridColumn)
+        End Sub
+
+        ''' <summary>The value (typed text as it is) as the column's data: an emptied cell is null.</summary>
+        Private Function Converti(ByVal c As GridColumn, ByVal v As Object) As Object
+            Dim dv As DataView = TryCast(_bs?.List, DataView)
+            Dim dc As DataColumn = If(dv Is Nothing, Nothing, dv.Table.Columns(c.FieldName))
+            If dc Is Nothing Then Return v
+            If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v).Trim = "" AndAlso dc.DataType IsNot GetType(String)) Then Return DBNull.Value
+            If dc.DataType IsNot v.GetType() Then Return Convert.ChangeType(v, dc.DataType)
+            Return v
         End Function
 
         ''' <summary>Writes a value typed or set into the row (on the new-item row, the row is added first).</summary>
@@ -533,15 +562,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     nRiga = _bs.IndexOf(drv)
                 End If
                 If drv.Row Is _nuova Then _nuovaToccata = True
-                Dim dc As DataColumn = drv.Row.Table.Columns(c.FieldName)
-                If dc Is Nothing Then Return
-                If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v).Trim = "" AndAlso dc.DataType IsNot GetType(String)) Then
-                    v = DBNull.Value
-                ElseIf dc.DataType IsNot v.GetType() Then
-                    v = Convert.ChangeType(v, dc.DataType)
-                End If
+                If Not drv.Row.Table.Columns.Contains(c.FieldName) Then Return
                 drv.BeginEdit()
-                drv(c.FieldName) = v
+                drv(c.FieldName) = Converti(c, v)
                 drv.EndEdit()
                 _riga = nRiga
                 If _bs.Position <> nRiga Then _bs.Position = nRiga

@@ -107,16 +107,18 @@ Public Class FRMMGARMATests
     End Sub
 
     <Fact>
-    Public Sub Digitato_FuoriIntervalloRifiutato()
+    Public Sub Digitato_FuoriIntervalloOIlleggibileRifiutato()
         Dim frm As FRMMGARMA = Apri()
         Dim g As DataGridView = frm.grArma.Grid
-        For Each strValore As String In {"1000", "12"}
+        For Each strValore As String In {"1000", "abc", "12"}
             frm.grvArma.FocusedColumn = frm.am_ggragg
             g.BeginEdit(True)
             g.EditingControl.Text = strValore
             g.EndEdit()
+            Assert.False(g.IsCurrentCellInEditMode)
         Next
         Assert.True(oApp.Detto("'Giorni Raggr.' deve essere compreso tra 0 e 999"))
+        Assert.True(oApp.Detto("Il valore di 'Giorni Raggr.' non è valido."))
         Assert.Equal(12, frm.dsArma.Tables("ARTMAGA").Rows(0)!am_ggragg)
     End Sub
 

@@ -64,6 +64,23 @@ Public Class FRMMGFASITests
     End Sub
 
     <Fact>
+    Public Sub FaseSvuotata_ObbligatoriaNonSalva()
+        Dim frm As FRMMGFASI = Apri()
+        Dim g As DataGridView = frm.grFasi.Grid
+        frm.grvFasi.FocusRow(2)
+        For Each oCella In {New With {.col = frm.af_descr, .testo = "Stiro"}, New With {.col = frm.af_fase, .testo = ""}}
+            frm.grvFasi.FocusedColumn = oCella.col
+            g.BeginEdit(True)
+            g.EditingControl.Text = oCella.testo
+            g.EndEdit()
+        Next
+        Assert.True(IsDBNull(frm.grvFasi.NTSGetCurrentDataRow()!af_fase))
+        frm.tlbSalva.PerformClick()
+        Assert.True(oApp.Detto("Il campo 'Fase' è obbligatorio."))
+        Assert.Equal(0, oApp.Sql("SELECT * FROM artfasi WHERE af_descr = 'Stiro'").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Nuovo_PrendeLaFaseOltreLaPiuAltaDelloSchermoEDelDatabase()
         Dim frm As FRMMGFASI = Apri()
         oApp.Sql("INSERT INTO artfasi (codditt, af_codart, af_fase) VALUES ('PROVA', 'FAS1', 7), ('PROVA', 'ALTRO', 30)")

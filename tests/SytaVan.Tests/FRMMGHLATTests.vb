@@ -126,6 +126,29 @@ Public Class FRMMGHLATTests
     End Sub
 
     <Fact>
+    Public Sub Esci_ChiudeConValoriDaMilleInSu()
+        Riga()
+        oApp.Sql("UPDATE artprox SET apx_esist = 1250")
+        Dim frm As FRMMGHLAT = Apri(Of FRMMGHLAT)()
+        frm.tlbEsci.PerformClick()
+        Assert.False(oApp.Detto("ASK:"))
+        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TestoIlleggibile_TornaAlValorePrecedente()
+        Riga()
+        Dim frm As FRMMGHLAT = Apri(Of FRMMGHLAT)()
+        frm.edApx_ultcos.Text = "abc"
+        frm.edApx_dtulcar.Text = "31/31/2024"
+        frm.tlbSalva.PerformClick()
+        Application.DoEvents()
+        Assert.False(oApp.Detto("ASK:"))
+        Assert.Equal(9.75D, NTSCDec(frm.edApx_ultcos.Text))
+        Assert.Equal(New Date(2024, 2, 10), CDate(frm.edApx_dtulcar.Text))
+    End Sub
+
+    <Fact>
     Public Sub DisponibilitaPerVariante_RaggiungeFRMTCDIPT()
         Riga("HLT")
         Dim frm As FRMMGHLAT = Apri(Of FRMMGHLAT)("HLT")
