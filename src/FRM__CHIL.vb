@@ -99,15 +99,17 @@ Public Class FRM__CHIL
         Return Nothing
     End Function
 
-    ''' <summary>The control the zoom works on: the active one, or the last one that had the focus.</summary>
+    ''' <summary>The control the zoom works on: the active one (its grid, for a cell's editor), or the last one that had the focus.</summary>
     Public Function NTSFindControlForZoom() As Control
         Dim c As Control = ActiveControl
         While c IsNot Nothing AndAlso TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
             c = CType(c, ContainerControl).ActiveControl
         End While
-        While c IsNot Nothing AndAlso TypeOf c IsNot NTSGrid AndAlso TypeOf c.Parent Is NTSGrid
-            c = c.Parent
+        Dim g As Control = c
+        While g IsNot Nothing AndAlso TypeOf g IsNot NTSGrid
+            g = g.Parent
         End While
+        If g IsNot Nothing Then c = g
         If c Is Nothing OrElse c Is Me Then c = NTSLastControlFocussed
         Return c
     End Function

@@ -24,6 +24,13 @@ Public Class NTSGridColumn
         End Set
     End Property
 
+    ''' <summary>A column that is not enabled takes no focus: neither typing nor a zoom reaches it.</summary>
+    Public Overrides ReadOnly Property CanFocus As Boolean
+        Get
+            Return _enabled
+        End Get
+    End Property
+
     Public Overrides ReadOnly Property CanEdit As Boolean
         Get
             Return _enabled AndAlso MyBase.CanEdit AndAlso Not (TypeOf View Is NTSGridView AndAlso Not CType(View, NTSGridView).NTSAllowUpdate)

@@ -142,6 +142,13 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
+        ''' <summary>Whether the focus may rest on the column's cells.</summary>
+        Public Overridable ReadOnly Property CanFocus As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
         Public Overridable ReadOnly Property CanEdit As Boolean
             Get
                 Return OptionsColumn.AllowEdit AndAlso Not OptionsColumn.ReadOnly
@@ -398,6 +405,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub Bs_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            ' A value the program writes into the new row counts as a change, as a typed one does.
+            If Not _building AndAlso e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso _nuova IsNot Nothing AndAlso RigaVista(e.NewIndex)?.Row Is _nuova Then _nuovaToccata = True
             If e.ListChangedType = System.ComponentModel.ListChangedType.ItemChanged AndAlso _grid IsNot Nothing AndAlso e.NewIndex < _grid.Grid.RowCount Then
                 _grid.Grid.InvalidateRow(e.NewIndex)
             Else
@@ -425,6 +434,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
                 If nCol < 0 Then nCol = If(g.CurrentCell IsNot Nothing, g.CurrentCell.ColumnIndex, If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1))
                 If nCol < 0 OrElse Not g.Columns(nCol).Visible Then nCol = If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1)
+                nCol = ColonnaConFuoco(nCol)
                 If nCol >= 0 Then g.CurrentCell = g.Rows(nRiga).Cells(nCol)
                 _riga = nRiga
                 If nRiga < _bs.Count AndAlso _bs.Position <> nRiga Then _bs.Position = nRiga
@@ -432,6 +442,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _building = b
             End Try
         End Sub
+
+        ''' <summary>The column given or, when it takes no focus, the next one that does (the one before, moving left).</summary>
+        Private Function ColonnaConFuoco(ByVal nCol As Integer) As Integer
+            If nCol < 0 OrElse Colonna(nCol).CanFocus Then Return nCol
+            Dim g As DataGridView = _grid.Grid
+            Dim aCol As List(Of DataGridViewColumn) = g.Columns.Cast(Of DataGridViewColumn).Where(Function(x) x.Visible AndAlso Colonna(x.Index).CanFocus).OrderBy(Function(x) x.DisplayIndex).ToList()
+            Dim nPos As Integer = g.Columns(nCol).DisplayIndex
+            Dim bIndietro As Boolean = ColonnaGriglia(_prevCol) IsNot Nothing AndAlso ColonnaGriglia(_prevCol).DisplayIndex > nPos
+            Dim dc As DataGridViewColumn = If(bIndietro, aCol.LastOrDefault(Function(x) x.DisplayIndex < nPos), aCol.FirstOrDefault(Function(x) x.DisplayIndex > nPos))
+            If dc Is Nothing Then dc = If(bIndietro, aCol.FirstOrDefault(), aCol.LastOrDefault())
+            Return If(dc Is Nothing, nCol, dc.Index)
+        End Function
 
         ''' <summary>
         ''' Gives each view column its grid column (a list of values for a column that has one) and
@@ -455,15 +477,23 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If dc.DefaultCellStyle.Format <> c.DisplayFormat Then dc.DefaultCellStyle.Format = c.DisplayFormat
                     If dc.Visible <> c.Visible Then dc.Visible = c.Visible
                 Next
-                Dim n As Integer = 0
-                For Each c As GridColumn In Columns.OrderBy(Function(x) If(x.Visible AndAlso x.VisibleIndex >= 0, x.VisibleIndex, Integer.MaxValue)).ToList()
-                    If ColonnaGriglia(c).DisplayIndex <> n Then ColonnaGriglia(c).DisplayIndex = n
-                    n += 1
-                Next
+                ' Mono sorts the columns again after each DisplayIndex set, and two columns with the same
+                ' index may come out either way: so each column in turn goes to the end, past every other.
+                Dim aOrdine As List(Of GridColumn) = Columns.OrderBy(Function(x) If(x.Visible AndAlso x.VisibleIndex >= 0, x.VisibleIndex, Integer.MaxValue)).ToList()
+                If Not aOrdine.Select(Function(x) ColonnaGriglia(x).DisplayIndex).SequenceEqual(Enumerable.Range(0, aOrdine.Count)) Then
+                    For Each c As GridColumn In aOrdine
+                        ColonnaGriglia(c).DisplayIndex = g.Columns.Count
+                    Next
+                End If
             Finally
                 _building = False
             End Try
             AggiornaRighe()
+            Dim cc As DataGridViewCell = _grid.Grid.CurrentCell
+            If _riga >= 0 AndAlso cc IsNot Nothing AndAlso Not Colonna(cc.ColumnIndex).CanFocus Then
+                SpostaCella(_riga, cc.ColumnIndex)
+                RaiseFocusEvents()
+            End If
         End Sub
 
         Private Function Colonna(ByVal nCol As Integer) As GridColumn

@@ -155,8 +155,12 @@ Public Class FRMMGARMATests
     <Fact>
     Public Sub Zoom_MagazzinoEFase()
         Dim frm As FRMMGARMA = Apri(bFasi:=True, strUltfase:="2")
-        NuovaRiga(frm, Nothing)
-        frm.ActiveControl = frm.grArma
+        ' The warehouse typed in the bottom row, its cell still in edit mode.
+        frm.grvArma.FocusRow(1)
+        frm.grvArma.FocusedColumn = frm.am_codmaga
+        frm.grArma.Grid.BeginEdit(True)
+        frm.grArma.Grid.EditingControl.Text = "2"
+        frm.ActiveControl = frm.grArma.Grid.EditingControl
         oApp.Zoom = Function(dt) dt.Select("tb_codmaga = 3")(0)
         frm.tlbZoom.PerformClick()
         Assert.Equal(3, frm.grvArma.NTSGetCurrentDataRow!am_codmaga)
@@ -168,6 +172,17 @@ Public Class FRMMGARMATests
         frm.grvArma.SetFocusedRowCellValue(frm.am_codart, "")
         frm.tlbZoom.PerformClick()
         Assert.True(oApp.Detto("Indicare l'articolo prima di inserire la fase."))
+    End Sub
+
+    <Fact>
+    Public Sub FaseBloccata_NonPrendeIlFuocoNeLoZoom()
+        Dim frm As FRMMGARMA = Apri()
+        frm.ActiveControl = frm.grArma
+        frm.grvArma.FocusedColumn = frm.am_fase
+        Assert.NotSame(frm.am_fase, frm.grvArma.FocusedColumn)
+        oApp.Zoom = Function(dt) If(dt.Columns.Contains("af_fase"), dt.Select("af_fase = 2")(0), Nothing)
+        frm.tlbZoom.PerformClick()
+        Assert.Equal(0, frm.grvArma.NTSGetCurrentDataRow!am_fase)
     End Sub
 
     <Fact>

@@ -197,8 +197,10 @@ Public Class FRMMGBARCTests
         Assert.True(oApp.Detto("ERR:Per il barcode EAN13 a valore indicare un codice articolo di 5 cifre al massimo."))
         frm.grvBarc.SetFocusedRowCellValue(frm.bc_code, "77")
         frm.tlbGeneraEAN13v.PerformClick()
+        frm.tlbNuovo.PerformClick()
+        frm.tlbGeneraEAN13p.PerformClick()
         Dim c As List(Of String) = Codici()
-        Assert.Equal({"2100123000005", "2200077000004"}, c)
+        Assert.Equal({"2100123000005", "2100124000004", "2200077000004"}, c)
         Assert.All(c, Sub(s) Assert.True(EanValido(s)))
     End Sub
 

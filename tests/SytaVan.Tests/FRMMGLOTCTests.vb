@@ -69,6 +69,18 @@ Public Class FRMMGLOTCTests
     End Sub
 
     <Fact>
+    Public Sub Raggruppa_ColonneVisibiliRestanoInOrdine()
+        Dettaglio(Sub(l)
+                      Dim attese As Func(Of String) = Function() String.Join(",", l.grvLotc.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).Select(Function(c) c.Name))
+                      Dim mostrate As Func(Of String) = Function() String.Join(",", l.grLotc.Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name))
+                      For i As Integer = 1 To 2
+                          l.tlbUbicazioni.PerformClick()
+                          Assert.Equal(attese(), mostrate())
+                      Next
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SenzaTaglie_DettaglioDisabilitato()
         oApp.Sql("UPDATE artico SET ar_codtagl = 0")
         Dim frm As FRMMGHLAP = oApp.Apri(Of FRMMGHLAP)(New CLE__CLDP With {.strPar2 = "ART1"})
