@@ -225,7 +225,7 @@ Namespace DevExpress.XtraBars
 
     Public Class BarManager
         Inherits Component
-        Implements ISupportInitialize
+        Implements ISupportInitialize, IMessageFilter
         Private _form As Control
 
         Public Property AllowCustomization As Boolean
@@ -241,8 +241,8 @@ Namespace DevExpress.XtraBars
             Set(value As Control)
                 _form = value
                 If TypeOf value Is Form Then
-                    CType(value, Form).KeyPreview = True
-                    AddHandler value.KeyDown, AddressOf Form_KeyDown
+                    Application.AddMessageFilter(Me)
+                    AddHandler value.Disposed, Sub() Application.RemoveMessageFilter(Me)
                 End If
             End Set
         End Property
@@ -276,15 +276,19 @@ Namespace DevExpress.XtraBars
             Next
         End Sub
 
-        Private Sub Form_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        ''' <summary>A key pressed anywhere on the form, a grid cell's editor too, runs the item whose shortcut it is.</summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Const WM_KEYDOWN As Integer = &H100
+            If m.Msg <> WM_KEYDOWN OrElse _form Is Nothing OrElse Control.FromHandle(m.HWnd)?.FindForm() IsNot _form Then Return False
+            Dim k As Keys = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
             For Each it As BarItem In Items
-                If it.ItemShortcut IsNot Nothing AndAlso it.ItemShortcut.Key = e.KeyData AndAlso it.Visible AndAlso it.Enabled Then
-                    e.Handled = True
+                If it.ItemShortcut IsNot Nothing AndAlso it.ItemShortcut.Key = k AndAlso it.Visible AndAlso it.Enabled Then
                     it.PerformClick()
-                    Exit For
+                    Return True
                 End If
             Next
-        End Sub
+            Return False
+        End Function
     End Class
 
 End Namespace

@@ -434,7 +434,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
                 If nCol < 0 Then nCol = If(g.CurrentCell IsNot Nothing, g.CurrentCell.ColumnIndex, If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1))
                 If nCol < 0 OrElse Not g.Columns(nCol).Visible Then nCol = If(g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)?.Index, -1)
-                nCol = ColonnaConFuoco(nCol)
                 If nCol >= 0 Then g.CurrentCell = g.Rows(nRiga).Cells(nCol)
                 _riga = nRiga
                 If nRiga < _bs.Count AndAlso _bs.Position <> nRiga Then _bs.Position = nRiga
@@ -489,11 +488,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _building = False
             End Try
             AggiornaRighe()
-            Dim cc As DataGridViewCell = _grid.Grid.CurrentCell
-            If _riga >= 0 AndAlso cc IsNot Nothing AndAlso Not Colonna(cc.ColumnIndex).CanFocus Then
-                SpostaCella(_riga, cc.ColumnIndex)
-                RaiseFocusEvents()
-            End If
+            If _grid.Grid.CurrentCell IsNot Nothing AndAlso Not Colonna(_grid.Grid.CurrentCell.ColumnIndex).CanFocus Then RaiseFocusEvents()
         End Sub
 
         Private Function Colonna(ByVal nCol As Integer) As GridColumn
@@ -771,6 +766,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim prev As Integer = _prevRow
                 _prevRow = row
                 OnFocusedRowChanged(New FocusedRowChangedEventArgs(prev, row))
+            End If
+            ' The focus leaves a column that takes none (the row's handlers may just have locked it).
+            Dim cc As DataGridViewCell = _grid?.Grid.CurrentCell
+            If _riga >= 0 AndAlso cc IsNot Nothing AndAlso Not Colonna(cc.ColumnIndex).CanFocus Then
+                SpostaCella(_riga, ColonnaConFuoco(cc.ColumnIndex))
+                ' A click selects the cell it hit after this: the selection then goes back to the focused cell.
+                If _grid.IsHandleCreated Then _grid.BeginInvoke(New MethodInvoker(Sub()
+                                                                                       _grid.Grid.ClearSelection()
+                                                                                       If _grid.Grid.CurrentCell IsNot Nothing Then _grid.Grid.CurrentCell.Selected = True
+                                                                                   End Sub))
             End If
             Dim col As GridColumn = FocusedColumn
             If col IsNot Nothing AndAlso col IsNot _prevCol Then
