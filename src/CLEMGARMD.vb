@@ -20,21 +20,39 @@ Public Class CLEMGARMD
     End Sub
 
     ''' <summary>
-    ''' A new or deleted row, or a loaded one with a stored value other than the loaded one (a form
-    ''' writes every bound field back, which marks the row modified even when nothing changed).
+    ''' A deleted row, a new one other than the record a part starts from (NuovaRegistrata) or that
+    ''' record with a value other than the one it was made with, or a loaded one with a stored value
+    ''' other than the loaded one (a form writes every bound field back, which marks the row modified
+    ''' even when nothing changed).
     ''' </summary>
     Protected Function TabellaCambiata(ByVal dtt As DataTable) As Boolean
         If dtt Is Nothing Then Return False
         For Each dr As DataRow In dtt.Rows
-            If dr.RowState = DataRowState.Added OrElse dr.RowState = DataRowState.Deleted Then Return True
-            If dr.RowState <> DataRowState.Modified Then Continue For
-            For Each dc As DataColumn In dtt.Columns
-                If dc.ColumnName.StartsWith("xx_") Then Continue For
-                If Not dr(dc, DataRowVersion.Original).Equals(dr(dc, DataRowVersion.Current)) Then Return True
-            Next
+            Select Case dr.RowState
+                Case DataRowState.Deleted
+                    Return True
+                Case DataRowState.Added
+                    If Not dtt.ExtendedProperties.ContainsKey(dr) OrElse Diversa(dr, CType(dtt.ExtendedProperties(dr), Object())) Then Return True
+                Case DataRowState.Modified
+                    If Diversa(dr, dtt.Columns.Cast(Of DataColumn).Select(Function(dc) dr(dc, DataRowVersion.Original)).ToArray()) Then Return True
+            End Select
         Next
         Return False
     End Function
+
+    ''' <summary>Whether a stored (not xx_) value of the row differs from the one given for its column.</summary>
+    Private Function Diversa(ByVal dr As DataRow, ByVal aValori() As Object) As Boolean
+        For Each dc As DataColumn In dr.Table.Columns
+            If Not dc.ColumnName.StartsWith("xx_") AndAlso Not aValori(dc.Ordinal).Equals(dr(dc)) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Adds the new record a part starts from, and keeps the values it is made with.</summary>
+    Protected Sub NuovaRegistrata(ByVal dtt As DataTable, ByVal dr As DataRow)
+        dtt.Rows.Add(dr)
+        dtt.ExtendedProperties(dr) = dr.ItemArray
+    End Sub
 
     ''' <summary>Puts the row at the position of the filtered rows back as it was loaded; True when it was a new row.</summary>
     Protected Function RipristinaRiga(ByVal dtt As DataTable, ByVal nPosition As Integer, ByVal strFilter As String) As Boolean
@@ -70,7 +88,7 @@ Public Class CLEMGARMD
         dr!ag_rimbors = "N"
         dr!ag_durata = 0
         dr!ag_valore = 0
-        dttGift.Rows.Add(dr)
+        NuovaRegistrata(dttGift, dr)
     End Sub
 
     Public Function GiftRecordIsChanged() As Boolean
@@ -901,7 +919,7 @@ Public Class CLEMGARMD
             dr(strCol) = 0D
         Next
         HlatCalcola(dr)
-        dttHlat.Rows.Add(dr)
+        NuovaRegistrata(dttHlat, dr)
     End Sub
 
     Public Function HlatRecordIsChanged() As Boolean

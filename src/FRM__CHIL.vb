@@ -20,7 +20,7 @@ Public Class FRM__CHIL
     Public frmAuto As New DevExpress.XtraEditors.XtraForm
     Private bActivated As Boolean
 
-    ''' <summary>Raised once, the first time the form is activated.</summary>
+    ''' <summary>Raised once, the first time the form is activated or shown (a form is not always activated).</summary>
     Public Event ActivatedFirst As EventHandler
 
     Public Sub New()
@@ -29,6 +29,13 @@ Public Class FRM__CHIL
 
     Protected Overrides Sub OnActivated(ByVal e As EventArgs)
         MyBase.OnActivated(e)
+        If bActivated Then Return
+        bActivated = True
+        RaiseEvent ActivatedFirst(Me, e)
+    End Sub
+
+    Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        MyBase.OnShown(e)
         If bActivated Then Return
         bActivated = True
         RaiseEvent ActivatedFirst(Me, e)

@@ -44,7 +44,6 @@ Public Class FRMMGARMATests
     <Fact>
     Public Sub UltimaFaseZero_ChiudeConMessaggio()
         Dim frm As FRMMGARMA = Apri(bFasi:=True, strUltfase:="0")
-        frm.FRMMGARMA_ActivatedFirst(frm, EventArgs.Empty)
         Assert.True(oApp.Detto("Impostare l'ultima fase in anagrafica articoli."))
         Assert.False(frm.Visible)
         Assert.True(Apri(bFasi:=True, strUltfase:="2").CheckUltfase())

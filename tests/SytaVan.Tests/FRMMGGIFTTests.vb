@@ -60,6 +60,21 @@ Public Class FRMMGGIFTTests
     End Sub
 
     <Fact>
+    Public Sub Esci_RigaNuova_ChiedeSoloSeCambiata()
+        Dim frm As FRMMGGIFT = Apri()
+        frm.tlbEsci.PerformClick()
+        Assert.False(frm.Visible)
+        Assert.False(oApp.Detto("ASK:"))
+        frm = Apri()
+        frm.edAg_valore.Text = "7"
+        oApp.Risposte.Enqueue(DialogResult.No)
+        frm.tlbEsci.PerformClick()
+        Assert.False(frm.Visible)
+        Assert.Equal(1, oApp.Messaggi.Where(Function(m) m.StartsWith("ASK:")).Count())
+        Assert.Equal(-1D, Valore())
+    End Sub
+
+    <Fact>
     Public Sub Chiudi_SiSalvaPrimaDiChiudere()
         oApp.Sql("INSERT INTO articogift (codditt, ag_codart, ag_valore) VALUES ('PROVA', 'GIFT1', 10)")
         Dim frm As FRMMGGIFT = Apri()
