@@ -7,7 +7,7 @@ Public Module AVVIO
     Public Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
         Dim frm As Form = Avvia(New CLE__APP, args)
-        If frm IsNot Nothing Then Application.Run(frm)
+        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then Application.Run(frm)
     End Sub
 
     ''' <summary>Opens the form the command line names; Nothing, after a message, when it can't.</summary>
