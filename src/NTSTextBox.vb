@@ -25,7 +25,7 @@ Public Class NTSTextBox
             If e.DesiredType Is GetType(DateTime) Then Return DateTime.Parse(strTesto)
             Return Convert.ChangeType(Decimal.Parse(strTesto, Globalization.NumberStyles.Number), e.DesiredType)
         Catch ex As Exception
-            BeginInvoke(New MethodInvoker(AddressOf b.ReadValue))
+            If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf b.ReadValue))
             Return CType(b.BindingManagerBase.Current, DataRowView)(b.BindingMemberInfo.BindingField)
         End Try
     End Function

@@ -488,7 +488,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _building = False
             End Try
             AggiornaRighe()
-            If _grid.Grid.CurrentCell IsNot Nothing AndAlso Not Colonna(_grid.Grid.CurrentCell.ColumnIndex).CanFocus Then RaiseFocusEvents()
+            Dim cc As DataGridViewCell = _grid.Grid.CurrentCell
+            If cc IsNot Nothing AndAlso ColonnaConFuoco(cc.ColumnIndex) <> cc.ColumnIndex Then RaiseFocusEvents()
         End Sub
 
         Private Function Colonna(ByVal nCol As Integer) As GridColumn
@@ -569,6 +570,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim dc As DataColumn = If(dv Is Nothing, Nothing, dv.Table.Columns(c.FieldName))
             If dc Is Nothing Then Return v
             If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v).Trim = "" AndAlso dc.DataType IsNot GetType(String)) Then Return DBNull.Value
+            ' A number is read with the group separators it is shown with.
+            If TypeOf v Is String AndAlso Type.GetTypeCode(dc.DataType) >= TypeCode.Int16 AndAlso Type.GetTypeCode(dc.DataType) <= TypeCode.Decimal Then v = Decimal.Parse(CStr(v), Globalization.NumberStyles.Number)
             If dc.DataType IsNot v.GetType() Then Return Convert.ChangeType(v, dc.DataType)
             Return v
         End Function
@@ -769,7 +772,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             ' The focus leaves a column that takes none (the row's handlers may just have locked it).
             Dim cc As DataGridViewCell = _grid?.Grid.CurrentCell
-            If _riga >= 0 AndAlso cc IsNot Nothing AndAlso Not Colonna(cc.ColumnIndex).CanFocus Then
+            If _riga >= 0 AndAlso cc IsNot Nothing AndAlso ColonnaConFuoco(cc.ColumnIndex) <> cc.ColumnIndex Then
                 SpostaCella(_riga, ColonnaConFuoco(cc.ColumnIndex))
                 ' A click selects the cell it hit after this: the selection then goes back to the focused cell.
                 If _grid.IsHandleCreated Then _grid.BeginInvoke(New MethodInvoker(Sub()

@@ -109,7 +109,7 @@ Public Class FRMMGARMATests
     Public Sub Digitato_FuoriIntervalloOIlleggibileRifiutato()
         Dim frm As FRMMGARMA = Apri()
         Dim g As DataGridView = frm.grArma.Grid
-        For Each strValore As String In {"1000", "abc", "12"}
+        For Each strValore As String In {"1,000", "abc", "12"}
             frm.grvArma.FocusedColumn = frm.am_ggragg
             g.BeginEdit(True)
             g.EditingControl.Text = strValore
