@@ -29,13 +29,15 @@ Public Class FRM__CHIL
 
     Protected Overrides Sub OnActivated(ByVal e As EventArgs)
         MyBase.OnActivated(e)
-        If bActivated Then Return
-        bActivated = True
-        RaiseEvent ActivatedFirst(Me, e)
+        PrimaAttivazione(e)
     End Sub
 
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
         MyBase.OnShown(e)
+        PrimaAttivazione(e)
+    End Sub
+
+    Private Sub PrimaAttivazione(ByVal e As EventArgs)
         If bActivated Then Return
         bActivated = True
         RaiseEvent ActivatedFirst(Me, e)

@@ -576,7 +576,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return v
         End Function
 
-        ''' <summary>Writes a value typed or set into the row (on the new-item row, the row is added first).</summary>
+        ''' <summary>Writes a value, already of the column's data type, into the row (on the new-item row, the row is added first).</summary>
         Private Sub ScriviCella(ByVal nRiga As Integer, ByVal c As GridColumn, ByVal v As Object)
             Dim drv As DataRowView = RigaVista(nRiga)
             Dim b As Boolean = _building
@@ -592,7 +592,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If drv.Row Is _nuova Then _nuovaToccata = True
                 If Not drv.Row.Table.Columns.Contains(c.FieldName) Then Return
                 drv.BeginEdit()
-                drv(c.FieldName) = Converti(c, v)
+                drv(c.FieldName) = v
                 drv.EndEdit()
                 _riga = nRiga
                 If _bs.Position <> nRiga Then _bs.Position = nRiga
@@ -682,7 +682,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _grid Is Nothing OrElse _bs Is Nothing OrElse column Is Nothing Then Return
             CloseEditor()
             If _riga < 0 Then FocusNewItemRow()
-            ScriviCella(_riga, column, value)
+            ScriviCella(_riga, column, Converti(column, value))
         End Sub
 
         ''' <summary>
