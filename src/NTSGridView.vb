@@ -69,10 +69,11 @@ Public Class NTSGridView
         Return GetFocusedDataRow()
     End Function
 
-    ''' <summary>Adds a row at the bottom and moves to it (to the named column, when given).</summary>
+    ''' <summary>Adds a row at the bottom and moves to it: to the named column, else to the first one shown.</summary>
     Public Sub NTSNuovo(Optional ByVal strColonna As String = "")
         If Not NTSAllowInsert OrElse Binding Is Nothing Then Return
-        FocusNewItemRow(If(strColonna = "", Nothing, Columns(strColonna)))
+        FocusNewItemRow(If(strColonna <> "", Columns(strColonna), Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).Where(Function(c) c.Visible) _
+                        .OrderBy(Function(c) If(c.VisibleIndex >= 0, c.VisibleIndex, Integer.MaxValue)).FirstOrDefault()))
     End Sub
 
     ''' <summary>

@@ -69,6 +69,14 @@ Public Class FRMMGBARCTests
     End Sub
 
     <Fact>
+    Public Sub Nuovo_ParteDalBarcode()
+        Barcode("12345670")
+        Dim frm As FRMMGBARC = Apri()
+        frm.tlbNuovo.PerformClick()
+        Assert.Same(frm.bc_code, frm.grvBarc.FocusedColumn)
+    End Sub
+
+    <Fact>
     Public Sub Salva_RifiutaCodiceVuotoODiAltri()
         Barcode("999", "ART2")
         Dim frm As FRMMGBARC = Apri()
