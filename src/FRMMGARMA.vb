@@ -247,6 +247,7 @@ Partial Public Class FRMMGARMA
 
             If oCleArmd.ArmaApri(DittaCorrente, oCleArmd.strArmaCodart, dsArma) = False Then
                 Me.Close()
+                Exit Sub
             End If
 
             dcArma.DataSource = dsArma.Tables("ARTMAGA")
@@ -539,9 +540,11 @@ Partial Public Class FRMMGARMA
             End If
 
             ' A non-zero warehouse code means the row's key is already set, so the column is
-            ' locked against changing it.
+            ' locked against changing it; a row without one keeps it editable.
             If NTSCInt(dr.Item("am_codmaga")) <> 0 Then
                 am_codmaga.Enabled = False
+            Else
+                am_codmaga.Enabled = True
             End If
         Catch ex As Exception
             GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)

@@ -145,7 +145,7 @@ Partial Public Class FRMMGBARC
     Public Overridable Sub Apri()
         Dim dttTabe As New DataTable
         Try
-            If Not oCleArmd.BarcApri(DittaCorrente, oCleArmd.strBarcCodart, dsBarc) Then Me.Close()
+            If Not oCleArmd.BarcApri(DittaCorrente, oCleArmd.strBarcCodart, dsBarc) Then Me.Close() : Exit Sub
             'ASSOCIAZIONI TRA BINDING SOURCE E DATASET CON I RELATIVI GRID
             dcBarc.DataSource = Nothing
             dcBarc.DataSource = dsBarc.Tables("BARCODE")

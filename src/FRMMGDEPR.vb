@@ -348,6 +348,7 @@ Partial Public Class FRMMGDEPR
 
       If Not oCleArmd.GetDataDepr(Me.tlbCommessa.Down, Me.tlbLotti.Down, Me.tlbUbicazioni.Down, dsDepr) Then
         Me.Close()
+        Exit Sub
       End If
 
 

@@ -208,6 +208,7 @@ Partial Public Class FRMMGFASI
 
             If oCleArmd.FasiApri(DittaCorrente, oCleArmd.strFasiCodart, dsFasi) = False Then
                 Me.Close()
+                Exit Sub
             End If
 
             ' FasiApri fills dsFasi with the ARTFASI table that the grid binds to.

@@ -181,7 +181,7 @@ Partial Public Class FRMMGGIFT
             InitControls()
 
             'Verifico apertura tabelle
-            If Not oCleArmd.GiftApri(DittaCorrente, oCallParams.strPar2, dttGift) Then Me.Close()
+            If Not oCleArmd.GiftApri(DittaCorrente, oCallParams.strPar2, dttGift) Then Me.Close() : Exit Sub
 
             'Bindo
             dcGift.DataSource = dttGift

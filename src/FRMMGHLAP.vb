@@ -181,6 +181,7 @@ Public Class FRMMGHLAP
             ' If the data cannot be opened, the form is closed.
             If Not oCleArmd.HlapApri(DittaCorrente, oCleArmd.strHlapCodart, dsHlap) Then
                 Close()
+                Exit Sub
             End If
 
             dcHlap.DataSource = dsHlap.Tables("ARTPRO")

@@ -172,9 +172,9 @@ Partial Public Class FRMMGHLAT
 
         Try
             InitControls()
-            ' Close does not end this handler, so the remaining load steps still run.
             If oCleArmd.HlatApri(DittaCorrente, oCleArmd.strHlatCodart, dsHlat) = False Then
                 Me.Close()
+                Exit Sub
             End If
             dcHlat.DataSource = dsHlat.Tables("ARTPROX")
             ' Accepting changes right after loading makes the loaded row the baseline for change

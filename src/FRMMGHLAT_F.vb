@@ -198,6 +198,7 @@ Partial Public Class FRMMGHLAT_F
 
             If oCleArmd.HlatApri(DittaCorrente, oCleArmd.strHlatCodart, dsHlat) = False Then
                 Me.Close()
+                Exit Sub
             End If
 
             dcHlat.DataSource = dsHlat.Tables("ARTPROX")

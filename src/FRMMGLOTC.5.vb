@@ -276,6 +276,7 @@ Handles tlbUbicazioni.ItemClick
             ' A False result from the entity closes the window.
             If Not oCleArmd.GetDataLotc(tlbCommessa.Down, tlbLotti.Down, tlbUbicazioni.Down, dsLotc) Then
                 Me.Close()
+                Exit Sub
             End If
 
             dcLotc.DataSource = dsLotc.Tables("LOTCPROTC")

@@ -112,6 +112,14 @@ Public Class FRMMGHLATTests
 
     <Fact>
     Public Sub RigaNuova_SalvataInteraORipristinata()
+        Dim frmF As FRMMGHLAT_F = Apri(Of FRMMGHLAT_F)()
+        frmF.edApx_ultpre.Text = "8"
+        frmF.tlbRipristina.PerformClick()
+        frmF.edApx_ultcos.Text = "2"
+        frmF.tlbSalva.PerformClick()
+        Assert.Equal(2D, CDec(Db("apx_ultcos")))
+        frmF.Close()
+        oApp.Sql("DELETE FROM artprox")
         Dim frm As FRMMGHLAT = Apri(Of FRMMGHLAT)()
         frm.edApx_ultpre.Text = "8"
         frm.tlbRipristina.PerformClick()
