@@ -1,6 +1,5 @@
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
-Imports DevExpress.XtraBars.Utils
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
 

@@ -5,11 +5,6 @@ Imports SytaVan.CLN__STD
 Imports SytaVan.CLE__APP
 Imports SytaVan.CLE__CLDP
 Imports SytaVan.CLE__MENU
-Imports SytaVan.CLE__CNFG
-Imports SytaVan.CLE__MAGA
-Imports SytaVan.CLE__ARTI
-Imports SytaVan.NTSScript
-Imports SytaVan.CLN__CorrUge
 
 Partial Public Class FRMMGFASI
     Inherits FRM__CHIL

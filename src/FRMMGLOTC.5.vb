@@ -1,5 +1,4 @@
 Imports SytaVan.CLN__STD
-Imports SytaVan.CLE__STD
 
 
 Partial Public Class FRMMGLOTC

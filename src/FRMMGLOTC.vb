@@ -1,15 +1,9 @@
 Imports SytaVan.CLN__STD
-Imports SytaVan.GITIP__CLASSE
 Imports System.Data.SqlClient
-Imports SytaVan.GITIP__CLASSE.GITIP__DIZDATI
 Imports SytaVan.CLE__CLDP
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors
 Imports System.String
-Imports DevExpress.XtraEditors.Repository
-Imports SytaVan.GITIP__DIZINI
-Imports SytaVan.CLE__CLMX
-Imports SytaVan.CFG__CREG
 Imports System.Data.Odbc
 
 Partial Public Class FRMMGLOTC
