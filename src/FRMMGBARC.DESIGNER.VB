@@ -5,7 +5,7 @@ Partial Class FRMMGBARC
 
     Public WithEvents grBarc As NTSGrid
     Public WithEvents grvBarc As NTSGridView
-    Public WithEvents SolnonexBarManager1 As NTSBarManager
+    Public WithEvents NtsBarManager1 As NTSBarManager
     Public WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
     Public WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
     Public WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
@@ -71,7 +71,7 @@ Partial Class FRMMGBARC
         Me.bc_tagl = New SytaVan.NTSGridColumn
         Me.bc_fase = New SytaVan.NTSGridColumn
         Me.xx_fase = New SytaVan.NTSGridColumn
-        Me.SolnonexBarManager1 = New SytaVan.NTSBarManager
+        Me.NtsBarManager1 = New SytaVan.NTSBarManager
         Me.tlbMain = New SytaVan.NTSBar
         Me.tlbNuovo = New SytaVan.NTSBarButtonItem
         Me.tlbSalva = New SytaVan.NTSBarButtonItem
@@ -99,7 +99,7 @@ Partial Class FRMMGBARC
         Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl
         CType(Me.grBarc, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grvBarc, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SolnonexBarManager1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NtsBarManager1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'frmPopup
@@ -395,17 +395,17 @@ Partial Class FRMMGBARC
         Me.xx_fase.Visible = True
         Me.xx_fase.VisibleIndex = 7
         '
-        'SolnonexBarManager1
+        'NtsBarManager1
         '
-        Me.SolnonexBarManager1.AllowCustomization = False
-        Me.SolnonexBarManager1.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.tlbMain})
-        Me.SolnonexBarManager1.DockControls.Add(Me.barDockControlTop)
-        Me.SolnonexBarManager1.DockControls.Add(Me.barDockControlBottom)
-        Me.SolnonexBarManager1.DockControls.Add(Me.barDockControlLeft)
-        Me.SolnonexBarManager1.DockControls.Add(Me.barDockControlRight)
-        Me.SolnonexBarManager1.Form = Me
-        Me.SolnonexBarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.tlbNuovo, Me.tlbSalva, Me.tlbCancella, Me.tlbRipristina, Me.tlbZoom, Me.tlbGuida, Me.tlbEsci, Me.tlbStrumenti, Me.tlbGeneraEAN8, Me.tlbGeneraEAN13, Me.tlbControllaEAN8, Me.tlbControllaEAN13, Me.tlbGeneraEAN8t, Me.tlbGeneraEAN13t, Me.tlbGeneraEAN13p, Me.tlbGeneraEAN13v, Me.tlbImpostaStampante, Me.tlbStampa, Me.tlbStampaVideo, Me.tlbGiftCard})
-        Me.SolnonexBarManager1.MaxItemId = 29
+        Me.NtsBarManager1.AllowCustomization = False
+        Me.NtsBarManager1.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.tlbMain})
+        Me.NtsBarManager1.DockControls.Add(Me.barDockControlTop)
+        Me.NtsBarManager1.DockControls.Add(Me.barDockControlBottom)
+        Me.NtsBarManager1.DockControls.Add(Me.barDockControlLeft)
+        Me.NtsBarManager1.DockControls.Add(Me.barDockControlRight)
+        Me.NtsBarManager1.Form = Me
+        Me.NtsBarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.tlbNuovo, Me.tlbSalva, Me.tlbCancella, Me.tlbRipristina, Me.tlbZoom, Me.tlbGuida, Me.tlbEsci, Me.tlbStrumenti, Me.tlbGeneraEAN8, Me.tlbGeneraEAN13, Me.tlbControllaEAN8, Me.tlbControllaEAN13, Me.tlbGeneraEAN8t, Me.tlbGeneraEAN13t, Me.tlbGeneraEAN13p, Me.tlbGeneraEAN13v, Me.tlbImpostaStampante, Me.tlbStampa, Me.tlbStampaVideo, Me.tlbGiftCard})
+        Me.NtsBarManager1.MaxItemId = 29
         '
         'tlbMain
         '
@@ -600,7 +600,7 @@ Partial Class FRMMGBARC
         Me.Text = "CODICI A BARRE"
         CType(Me.grBarc, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grvBarc, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SolnonexBarManager1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NtsBarManager1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
     End Sub
 End Class
