@@ -48,8 +48,7 @@ Partial Public Class FRMMGLOTC
     Public WithEvents grLotc As SytaVan.NTSGrid
     Public WithEvents grvLotc As SytaVan.NTSGridView
     ''' <summary>
-    ''' On-hand quantity columns, numbered 01 to 24, one per period. Numbers 17 to 24 are declared
-    ''' further down, after a run of separately named columns.
+    ''' On-hand quantity columns, numbered 01 to 24, one per period.
     ''' </summary>
     Public WithEvents apt_esist01 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist02 As SytaVan.NTSGridColumn
@@ -67,14 +66,6 @@ Partial Public Class FRMMGLOTC
     Public WithEvents apt_esist14 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist15 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist16 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_79_16 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_579_17 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_532_18 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_141_19 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_766_20 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_407_21 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_32_22 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_657_23 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist17 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist18 As SytaVan.NTSGridColumn
     Public WithEvents apt_esist19 As SytaVan.NTSGridColumn
@@ -151,30 +142,6 @@ Partial Public Class FRMMGLOTC
     Public WithEvents apt_ordin22 As SytaVan.NTSGridColumn
     Public WithEvents apt_ordin23 As SytaVan.NTSGridColumn
     Public WithEvents apt_ordin24 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_751_77 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_95_78 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_469_79 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_860_80 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_188_81 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_594_82 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_0_83 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_375_84 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_813_85 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_203_86 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_625_87 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_0_88 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_422_89 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_843_90 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_265_91 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_640_92 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_77_93 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_515_94 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_15_95 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_499_96 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_936_97 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_343_98 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_749_99 As SytaVan.NTSGridColumn
-    Public WithEvents GridColumn1_139_100 As SytaVan.NTSGridColumn
     ''' <summary>
     ''' Committed quantity columns, 01 to 24, one per period. Every quantity kind uses the same
     ''' two-digit suffix, so a given number marks the same period in each set.
