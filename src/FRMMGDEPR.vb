@@ -297,10 +297,10 @@ Partial Public Class FRMMGDEPR
   End Sub
 
   Public Overridable Sub tlbDettTCO_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbDettTCO.ItemClick
-    Dim Form01 As FRMMGLOTC
+    Dim oChild As FRMMGLOTC
     Dim oKeyPrg As New CLE__CLDP
 
-    Form01 = Nothing
+    oChild = Nothing
 
     Try
 
@@ -319,17 +319,17 @@ Partial Public Class FRMMGDEPR
       oCleArmd.strLotcDesFase = lbXx_fase.Text
 
       ' The detail form is modal. It is disposed in Finally whether it closed normally or failed.
-      Form01 = CType(NTSNewFormModal("FRMMGLOTC"), FRMMGLOTC)
-      Form01.Init(oMenu, oKeyPrg, DittaCorrente, Nothing)
-      Form01.InitEntity(oCleArmd)
-      Form01.ShowDialog()
+      oChild = CType(NTSNewFormModal("FRMMGLOTC"), FRMMGLOTC)
+      oChild.Init(oMenu, oKeyPrg, DittaCorrente, Nothing)
+      oChild.InitEntity(oCleArmd)
+      oChild.ShowDialog()
 
     Catch ex As Exception
       GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
-      If Not Form01 Is Nothing Then
-        Form01.Dispose()
-        Form01 = Nothing
+      If Not oChild Is Nothing Then
+        oChild.Dispose()
+        oChild = Nothing
       End If
     End Try
   End Sub

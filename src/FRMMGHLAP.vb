@@ -20,7 +20,7 @@ Public Class FRMMGHLAP
     Public Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, _
                          Optional ByVal Ditta As String = "", _
                          Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
-        Dim oChild As Object
+        Dim oEntity As Object
         Dim strErrore As String
 
         oMenu = Menu
@@ -42,13 +42,13 @@ Public Class FRMMGHLAP
         Me.MinimumSize = Me.Size
 
         strErrore = ""
-        oChild = Nothing
+        oEntity = Nothing
         ' The entity is created by name. If that fails, the error is shown and Init returns False.
-        If Not CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", oChild, strErrore, False, "", "") Then
+        If Not CLN__STD.NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", oEntity, strErrore, False, "", "") Then
             oApp.MsgBoxErr(oApp.Tr(Me, 128550728307822408, "ERRORE in fase di creazione Entity:" & vbCrLf & strErrore))
             Return False
         End If
-        oCleArmd = CType(oChild, CLEMGARMD)
+        oCleArmd = CType(oEntity, CLEMGARMD)
 
         bRemoting = Menu.Remoting("BNMGARMD", strRemoteServer, strRemotePort)
 

@@ -160,7 +160,7 @@ Partial Public Class FRMMGHLAT
         End Try
     End Sub
 
-    Public Overridable Sub FRMMGARMA_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ActivatedFirst
+    Public Overridable Sub FRMMGHLAT_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ActivatedFirst
         Try
         Catch ex As Exception
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

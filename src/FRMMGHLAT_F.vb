@@ -183,7 +183,7 @@ Partial Public Class FRMMGHLAT_F
 
 #Region "Gestione eventi form"
 
-    Public Overridable Sub FRMMGARMA_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ActivatedFirst
+    Public Overridable Sub FRMMGHLAT_F_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ActivatedFirst
         Try
 
         Catch ex As Exception
@@ -192,7 +192,7 @@ Partial Public Class FRMMGHLAT_F
         End Try
     End Sub
 
-    Public Overridable Sub FRMMGHLAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Public Overridable Sub FRMMGHLAT_F_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Call InitControls()
 
@@ -244,7 +244,7 @@ Partial Public Class FRMMGHLAT_F
         End Try
     End Sub
 
-    Public Overridable Sub FRMMGHLAT_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Public Overridable Sub FRMMGHLAT_F_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             ' Errors while disposing are ignored because the form is already closed.
             dcHlat.Dispose()
@@ -253,7 +253,7 @@ Partial Public Class FRMMGHLAT_F
         End Try
     End Sub
 
-    Public Overridable Sub FRMMGHLAT_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Public Overridable Sub FRMMGHLAT_F_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing stops whenever Salva fails or is cancelled. Esci already calls Salva before
         ' Close, so that path runs it a second time here.
         If Salva() = False Then
@@ -277,7 +277,7 @@ Partial Public Class FRMMGHLAT_F
 
     Public Overridable Sub tlbRipristina_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRipristina.ItemClick
         Dim rVal As DialogResult
-        Dim blnControlCollapsed As Boolean = False
+        Dim bClear As Boolean = False
         Try
             ValidaLastControl()
             ' A Nothing sender means the call came from Salva after the user answered No, so the
@@ -297,14 +297,14 @@ Partial Public Class FRMMGHLAT_F
                     ' controls again.
                     If dsHlat.Tables("ARTPROX").Rows.Count = 1 And _
                        dsHlat.Tables("ARTPROX").Rows(0).RowState = DataRowState.Added Then
-                        blnControlCollapsed = True
+                        bClear = True
                         NTSFormClearDataBinding(Me)
                     End If
                     oCleArmd.HlatRipristina(dcHlat.Position, dcHlat.Filter)
-                    If blnControlCollapsed Then NTSFormAddDataBinding(dcHlat, Me)
+                    If bClear Then NTSFormAddDataBinding(dcHlat, Me)
             End Select
         Catch ex As Exception
-            If blnControlCollapsed Then NTSFormAddDataBinding(dcHlat, Me)
+            If bClear Then NTSFormAddDataBinding(dcHlat, Me)
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Sub
         End Try

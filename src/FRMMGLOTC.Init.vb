@@ -27,15 +27,15 @@ Partial Public Class FRMMGLOTC
         ' the minimum would be the default form size.
         Me.MinimumSize = Me.Size
 
-        Dim strError As String = "", obj1 As Object = Nothing
+        Dim strError As String = "", oEntity As Object = Nothing
 
         'Instanzio Entity
-        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", obj1, strError, False, "", "") Then
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", oEntity, strError, False, "", "") Then
             ' oCleArmd stays Nothing on this path, so nothing after Init may use it.
             oApp.MsgBoxErr(oApp.Tr(Me, 128550728307822408, "ERRORE in fase di creazione Entity:" & vbCrLf & strError))
             Return False
         Else
-            Me.oCleArmd = obj1
+            Me.oCleArmd = oEntity
             'Gestione per eventuale ambiente remoto
             bRemoting = Menu.Remoting("BNMGARMD", strRemoteServer, strRemotePort)
             'Carico eventi
