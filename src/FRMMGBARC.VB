@@ -137,7 +137,7 @@ Partial Public Class FRMMGBARC
             bc_code.NTSSetRichiesto()
             NTSScriptExec("InitControls", Me, Nothing)
         Catch Ex As Exception
-            Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
@@ -247,7 +247,7 @@ Partial Public Class FRMMGBARC
             GctlSetRoules()
             Me.Cursor = Cursors.Default
         Catch Ex As Exception
-            Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -267,7 +267,7 @@ Partial Public Class FRMMGBARC
             End Select
             Return True
         Catch Ex As Exception
-            Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -282,7 +282,7 @@ Partial Public Class FRMMGBARC
             End If 'VEBIN0286
         Catch Ex As Exception
             Me.Cursor = Cursors.Default
-            Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.grvBarc.NTSNuovo("")
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -312,7 +312,7 @@ Partial Public Class FRMMGBARC
         Try
             Salva()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Partial Public Class FRMMGBARC
             If Not Me.grvBarc.NTSDeleteRigaCorrente(Me.dcBarc, True, Nothing) Then Exit Sub
             oCleArmd.BarcSalva(True)
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -331,7 +331,7 @@ Partial Public Class FRMMGBARC
             oCleArmd.BarcRipristina(dcBarc.Position, dcBarc.Filter)
             Me.grvBarc.NTSRipristinaRigaCorrenteAfter()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -351,9 +351,9 @@ Partial Public Class FRMMGBARC
                     End If
                     Me.SetFastZoom(NTSCStr(CType(CType(ccActive, NTSGrid).DefaultView, NTSGridView).EditingValue), oParams)
                     oParams.strTipo = NTSCStr(Me.grvBarc.NTSGetCurrentDataRow.Item("bc_codart"))
-                    NTSZOOM.strIn = NTSCStr(DirectCast(grvBarc, DevExpress.XtraGrid.Views.Grid.GridView).EditingValue)
+                    NTSZOOM.strIn = NTSCStr(grvBarc.EditingValue)
                     NTSZOOM.ZoomStrIn("ZOOMARTFASI", DittaCorrente, oParams)
-                    If NTSZOOM.strIn <> NTSCStr(DirectCast(grvBarc, DevExpress.XtraGrid.Views.Grid.GridView).EditingValue) Then
+                    If NTSZOOM.strIn <> NTSCStr(grvBarc.EditingValue) Then
                         Me.grvBarc.SetFocusedRowCellValue(Me.bc_fase, NTSZOOM.strIn)
                     End If
                     Exit Sub
@@ -363,7 +363,7 @@ Partial Public Class FRMMGBARC
                 Me.NTSCallStandardZoom()
             End If
         Catch Ex As Exception
-            Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -386,7 +386,7 @@ Partial Public Class FRMMGBARC
                 End With
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -409,7 +409,7 @@ Partial Public Class FRMMGBARC
                 End With
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -425,7 +425,7 @@ Partial Public Class FRMMGBARC
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_tipo") = strTipo
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class FRMMGBARC
                 dsBarc.Tables("BARCODE").Rows(dcBarc.Position).Item("bc_tipo") = strTipo
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -450,7 +450,7 @@ Partial Public Class FRMMGBARC
             If Not oCleArmd.RecordGeneraEANPerTaglia(EAN8) Then Exit Sub
             Apri()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -459,7 +459,7 @@ Partial Public Class FRMMGBARC
             If Not oCleArmd.RecordGeneraEANPerTaglia(EAN13) Then Exit Sub
             Apri()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -467,7 +467,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.GeneraEAN13_p_v(1)
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -475,7 +475,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.GeneraEAN13_p_v(2)
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -485,11 +485,11 @@ Partial Public Class FRMMGBARC
             If intNumBarcode = 0 Then
                 Exit Sub
             End If
-            If oCleArmd.GeneraEANGiftCard(intNumBarcode, 2) Then
+            If oCleArmd.GeneraEANGiftCard(intNumBarcode, EAN13) Then
                 Me.Apri()
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -497,7 +497,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.Stampa(1)
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -505,7 +505,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.Stampa(0)
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -528,7 +528,7 @@ Partial Public Class FRMMGBARC
         Try
             If Not Salva() Then e.Allow = False
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -546,7 +546,7 @@ Partial Public Class FRMMGBARC
                 End If
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -554,7 +554,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.AbilitaCellaMatricola()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -562,7 +562,7 @@ Partial Public Class FRMMGBARC
         Try
             Me.AbilitaCellaMatricola()
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -585,7 +585,7 @@ Partial Public Class FRMMGBARC
                 End If
                 Return True
             Catch Ex As Exception
-                Dim strErrore As String = SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+                SytaVan.GestError(Ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
             End Try
         Finally
             bInAbilitaCellaEnter = False
@@ -596,18 +596,17 @@ Partial Public Class FRMMGBARC
 
     Public Overridable Sub Stampa(ByVal nDestin As Integer)
         Dim ss As Object
-        Dim r As Integer = 0
         Dim strSf As String = ""
         Try
             strSf = "{BARCODE.codditt} = " & CStrSQL(DittaCorrente) & " And {BARCODE.bc_codart} = " & CStrSQL(oCleArmd.strBarcCodart)
             ss = oMenu.ReportPEInit(oApp.Ditta, Me, "BSMGARTI", "Reports1", " ", 0, nDestin, "BSMGBARC.RPT", False, "Barcode articolo : " & oCleArmd.strBarcCodart, False)
             If ss Is Nothing Then Exit Sub
             For i As Integer = 1 To UBound(ss, 2)
-                r = oMenu.PESetSelectionFormula(NTSCInt(ss(0, i)), CrpeResolveFormula(Me, CStr(ss(2, i)), strSf))
-                r = oMenu.ReportPEVai(NTSCInt(ss(0, i)))
+                oMenu.PESetSelectionFormula(NTSCInt(ss(0, i)), CrpeResolveFormula(Me, CStr(ss(2, i)), strSf))
+                oMenu.ReportPEVai(NTSCInt(ss(0, i)))
             Next
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -638,7 +637,7 @@ Partial Public Class FRMMGBARC
                 Me.Salva()
             End If
         Catch ex As Exception
-            Dim strErrore As String = SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+            SytaVan.GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         End Try
     End Sub
 

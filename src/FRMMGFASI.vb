@@ -40,9 +40,8 @@ Partial Public Class FRMMGFASI
         'Istanzio ENTITIES
         Dim MsgErr As String = ""
         Dim objTmp As Object = Nothing
-        ' NTSIstanziaDll's result is compared as the string "True", so any other value, including
-        ' an empty one, aborts Init with the error text collected in MsgErr.
-        If NTSCStr(NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", objTmp, MsgErr, False, "", "")) <> "True" Then
+        ' If the entity cannot be created, Init stops with the error text collected in MsgErr.
+        If Not NTSIstanziaDll(oApp.ServerDir, oApp.NetDir, "BNMGARMD", "BEMGARMD", objTmp, MsgErr, False, "", "") Then
             oApp.MsgBoxErr(oApp.Tr(Me, 128550728307822408, "ERRORE in fase di creazione Entity:" & vbCrLf & MsgErr))
             Return False
         End If
@@ -128,7 +127,7 @@ Partial Public Class FRMMGFASI
 
             ' The correction factor ranges from 0 to 9999.99999 and is shown with five decimals,
             ' e.g. 1.25 displays as 1.25000.
-            af_fcorrlt.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128828971221203489, "Fattore Correz. L.T."), "#,##0.00000", 10, 0, NTSCDec(9999.99999))
+            af_fcorrlt.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128828971221203489, "Fattore Correz. L.T."), "#,##0.00000", 10, 0, 9999.99999D)
 
             af_makebuy.NTSSetParamCMB(oMenu, oApp.Tr(Me, 128828971235266079, "Make or Buy"), dttValori, "val", "cod")
 
@@ -195,8 +194,6 @@ Partial Public Class FRMMGFASI
     End Function
 
     Public Overridable Sub FRMMGFASI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim dttValori As New DataTable
-
 
         Try
             InitControls()

@@ -68,7 +68,6 @@ Public Class FRMMGHLAP
     End Function
 
     Public Overridable Sub InitControls()
-        Dim strErrore As String
         InitControlsBeginEndInit(Me, False)
         Try
             Try
@@ -125,7 +124,7 @@ Public Class FRMMGHLAP
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         ' Runs after any error caught above, so the begin/end pairing always closes.
         InitControlsBeginEndInit(Me, True)
@@ -215,7 +214,7 @@ Public Class FRMMGHLAP
         Catch ex As Exception
             ' The cursor is reset on error as well, because the normal reset above may be skipped.
             Cursor = Windows.Forms.Cursors.Default
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' The validation table is released even when loading fails.
             dtTemp.Clear()
@@ -237,7 +236,6 @@ Public Class FRMMGHLAP
     Public Overridable Sub tlbMovimenti_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbMovimenti.ItemClick
         Dim sData As String = ""
         Dim nMagaz As Integer
-        Dim strErrore As String
 
         Try
 
@@ -253,7 +251,7 @@ Public Class FRMMGHLAP
             ' warehouse as 4 digits, ";000000000;A;", the phase as 4 digits, then ";". Warehouse 3
             ' with phase 0 gives "...;0003;000000000;A;0000;". PadRight does not shorten a longer
             ' code.
-            sData = "APRI:" & NTSCStr(oCleArmd.strHlapCodart).ToString.PadRight(CLN__STD.CodartMaxLen, " "c) & ";" & _
+            sData = "APRI:" & NTSCStr(oCleArmd.strHlapCodart).PadRight(CLN__STD.CodartMaxLen, " "c) & ";" & _
                     nMagaz.ToString.PadLeft(4, "0"c) & ";" & _
                     "000000000;A;" & _
                     NTSCInt(IIf(oCleArmd.dHlapFase >= 0, oCleArmd.dHlapFase, 0)).ToString.PadLeft(4, "0"c) & ";"
@@ -261,14 +259,13 @@ Public Class FRMMGHLAP
             oMenu.RunChild("BSMGSCHE", "CLSMGSCHE", " ", DittaCorrente, "", "", Nothing, sData, True, True)
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub tlbSaldoMatricoleAperte_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbSaldoMatricoleAperte.ItemClick
         Dim sData As String = ""
         Dim nMagaz As Integer = 0
-        Dim strErrore As String
 
         Try
 
@@ -277,7 +274,7 @@ Public Class FRMMGHLAP
             End If
 
             ' Same layout as the movements call, but with "K" in place of "A" and a trailing "-1".
-            sData = "APRI:" & NTSCStr(oCleArmd.strHlapCodart).ToString.PadRight(CLN__STD.CodartMaxLen, " "c) & ";" & _
+            sData = "APRI:" & NTSCStr(oCleArmd.strHlapCodart).PadRight(CLN__STD.CodartMaxLen, " "c) & ";" & _
                     nMagaz.ToString.PadLeft(4, "0"c) & ";" & _
                     "".PadLeft(9, "0"c) & ";K;" & _
                     NTSCInt(IIf(oCleArmd.dHlapFase >= 0, oCleArmd.dHlapFase, 0)).ToString.PadLeft(4, "0"c) & ";-1"
@@ -285,7 +282,7 @@ Public Class FRMMGHLAP
             oMenu.RunChild("BSMGSCHE", "CLSMGSCHE", " ", DittaCorrente, "", "", Nothing, sData, True, True)
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -294,7 +291,6 @@ Public Class FRMMGHLAP
         Dim nMagaz As Integer
         Dim oParam As New CLE__PATB
         Dim sWhereAgg As String
-        Dim strErrore As String
 
         Try
 
@@ -334,7 +330,7 @@ Public Class FRMMGHLAP
             If DirectCast(oParam.oParam, DataTable).Rows.Count = 0 Then Exit Sub
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -342,7 +338,6 @@ Public Class FRMMGHLAP
     Public Overridable Sub tlbDettaglioProgressivi_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbDettaglioProgressivi.ItemClick
         Dim oChild As FRMMGDEPR = Nothing
         Dim oParam As New CLE__CLDP
-        Dim strErrore As String
 
         Try
 
@@ -368,7 +363,7 @@ Public Class FRMMGHLAP
             oChild.ShowDialog()
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' The modal child is disposed even when an error occurs.
             If Not (oChild Is Nothing) Then
@@ -380,7 +375,6 @@ Public Class FRMMGHLAP
 
     Public Overridable Sub tlbTaglie_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbTaglie.ItemClick
         Dim oParam As New CLE__CLDP
-        Dim strErrore As String
 
         Try
 
@@ -419,14 +413,13 @@ Public Class FRMMGHLAP
             oMenu.RunChild("SytaVan", "FRMTCDIPT", "", DittaCorrente, "", "BNTCDIPT", oParam, "", True, True)
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub tlbNavigazione_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbNavigazione.ItemClick
         Dim nMagaz As Integer
         Dim sData As String = ""
-        Dim strErrore As String
 
         Try
 
@@ -438,14 +431,14 @@ Public Class FRMMGHLAP
 
             ' Here the item code is padded on the left, not the right as in the two calls that
             ' build "APRI:", and the warehouse comes after the phase.
-            sData = "A;" & NTSCStr(oCleArmd.strHlapCodart).ToString.PadLeft(CLN__STD.CodartMaxLen, " "c) & ";" & _
+            sData = "A;" & NTSCStr(oCleArmd.strHlapCodart).PadLeft(CLN__STD.CodartMaxLen, " "c) & ";" & _
                     NTSCInt(IIf(oCleArmd.dHlapFase >= 0, oCleArmd.dHlapFase, 0)).ToString.PadLeft(4, "0"c) & ";" & _
                     nMagaz.ToString.PadLeft(4, "0"c)
 
             oMenu.RunChild("BSDBNMRP", "CLSDBNMRP", " ", DittaCorrente, "", "", Nothing, sData, True, True)
 
         Catch ex As Exception
-            strErrore = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub

@@ -40,8 +40,6 @@ Partial Public Class FRMMGLOTC
     Public Overridable Sub FRMMGLOTC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
  Handles MyBase.Load
 
-        Dim strErrore As String
-
         ' Recupera l'ultima modalità di raggruppamento dell'utente sul database
         Dim bRaggrCommeca As Boolean = oMenu.GetSettingBus("BNMGLOTC", "RECENT", ".", "RaggrCommeca", "0", " ", "0")
         Dim bRaggrLotto As Boolean = oMenu.GetSettingBus("BNMGLOTC", "RECENT", ".", "RaggrLotto", "0", " ", "0")
@@ -49,7 +47,6 @@ Partial Public Class FRMMGLOTC
 
         Dim dtControlloGes As DataTable
         Dim iConta As Integer = 0
-        Dim strGescomm As String = ""
 
         dtControlloGes = New DataTable
 
@@ -74,9 +71,9 @@ Partial Public Class FRMMGLOTC
             ' error handler and ApriDataSet is never called.
             With dtControlloGes.Rows(0)
                 ' Any value other than "N", including blank, counts as tracked.
-                bGescomm = IIf(NTSCStr(.Item("ar_gescomm")) <> "N", True, False)
-                bGeslotti = IIf(NTSCStr(.Item("ar_geslotti")) <> "N", True, False)
-                bGesubic = IIf(NTSCStr(.Item("ar_gesubic")) <> "N", True, False)
+                bGescomm = (NTSCStr(.Item("ar_gescomm")) <> "N")
+                bGeslotti = (NTSCStr(.Item("ar_geslotti")) <> "N")
+                bGesubic = (NTSCStr(.Item("ar_gesubic")) <> "N")
             End With
 
             If NTSCStr(dtControlloGes.Rows(0).Item("ar_gescomm")) = "N" Then
@@ -131,7 +128,7 @@ Partial Public Class FRMMGLOTC
 
 
         Catch objErr As Exception
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         Finally
             ' The table is released in Finally, so it is freed even when the load fails.
@@ -153,8 +150,6 @@ Partial Public Class FRMMGLOTC
     Public Overridable Sub FRMMGLOTC_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
  Handles Me.FormClosing
 
-        Dim strErrore As String
-
         'Memorizza sul database il raggruppamento scelto dall'utente
         Try
 
@@ -167,7 +162,7 @@ Partial Public Class FRMMGLOTC
             ' Memorizza ubicazione...
             oMenu.SaveSettingBus("BNMGLOTC", "RECENT", ".", "RaggrUbicaz", IIf(tlbUbicazioni.Down, "-1", "0").ToString, " ", "NS.", "...", "...")
         Catch objErr As Exception
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
 
@@ -197,8 +192,6 @@ Partial Public Class FRMMGLOTC
     Public Overridable Sub tlbCommessa_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
    Handles tlbCommessa.ItemClick
 
-        Dim strErrore As String
-
         Try
             ' Setting Down during load must not reload the data. Load calls ApriDataSet itself,
             ' once, after all buttons are set.
@@ -207,7 +200,7 @@ Partial Public Class FRMMGLOTC
             ApriDataSet()
 
         Catch objErr As Exception
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -215,15 +208,13 @@ Partial Public Class FRMMGLOTC
     Public Overridable Sub tlbLotti_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
    Handles tlbLotti.ItemClick
 
-        Dim strErrore As String
-
         Try
             If bOnLoading Then Exit Sub
 
             ApriDataSet()
 
         Catch objErr As Exception
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -231,15 +222,13 @@ Partial Public Class FRMMGLOTC
     Public Overridable Sub tlbUbicazioni_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
 Handles tlbUbicazioni.ItemClick
 
-        Dim strErrore As String
-
         Try
             If bOnLoading Then Exit Sub
 
             ApriDataSet()
 
         Catch objErr As Exception
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -262,8 +251,6 @@ Handles tlbUbicazioni.ItemClick
     ''' which grouping columns are shown.
     ''' </summary>
     Public Overridable Sub ApriDataSet()
-
-        Dim strFiltro As String = ""
 
         Dim dtTaglie As DataTable
 
@@ -340,8 +327,7 @@ Handles tlbUbicazioni.ItemClick
 
 
         Catch objErr As Exception
-            Dim strErrore As String
-            strErrore = GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(objErr, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             dtTaglie.Clear()
             dtTaglie.Dispose()

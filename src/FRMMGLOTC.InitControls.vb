@@ -6,7 +6,6 @@ Partial Public Class FRMMGLOTC
     '*********************************************************************
     Public Overridable Sub InitControls()
         '--------------------------------------------------------------
-        Dim strErr As String
 
         'Setto le property di tutti i controlli prima di fare il dettaglio
         'grande attenzione il nome del controllo e il nome della property 
@@ -45,7 +44,7 @@ Partial Public Class FRMMGLOTC
             xx_commeca.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128828971624799822, "Descrizione commessa"), 0, True)
             ' Lot numbers are limited to 9 digits, from 0 to 999999999. The top value fits in an
             ' Int32 (max 2147483647), which matches the cint note at the end of the line.
-            apt_lotto.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130991381852735324, "Lotto"), "0", 9, Decimal.Zero, New Decimal(999999999)) 'cint, unico
+            apt_lotto.NTSSetParamNUM(oMenu, oApp.Tr(Me, 130991381852735324, "Lotto"), "0", 9, 0, 999999999) 'cint, unico
             xx_lotto.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130991382169784452, "Descrizione lotto"), 0, True)
             ' Location is a string column, unlike commessa and lot, which are numeric.
             apt_ubicaz.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130991382440534665, "Ubicazione"), 0, True)
@@ -170,8 +169,8 @@ Partial Public Class FRMMGLOTC
         Catch ex As Exception
             ' An exception from any step after the glyph block stops the remaining steps,
             ' including the read-only flags and the script hook. The error is handed to GestError
-            ' with the log file and the error-info settings, and strErr receives its result.
-            strErr = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            ' with the log file and the error-info settings.
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
         ' This closes the begin/end pair opened with False before the Try. It must stay outside
