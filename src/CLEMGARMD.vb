@@ -379,7 +379,7 @@ Public Class CLEMGARMD
     Public strBarcCodart As String = ""
     Public strBarcUnmis As String = ""
     Public strBarcConfez2 As String = ""
-    Public strBarcunmis2 As String = ""
+    Public strBarcUnmis2 As String = ""
     Public dBarcQtacon2 As Decimal
     Public dBarcConver As Decimal
     ''' <summary>Phases managed, and the phase new barcodes get.</summary>
@@ -460,7 +460,7 @@ Public Class CLEMGARMD
         Dim dtt As New DataTable
         dtt.Columns.Add("tb_codumis", GetType(String))
         dtt.Columns.Add("tb_desumis", GetType(String))
-        For Each strUm As String In {strBarcUnmis, strBarcConfez2, strBarcunmis2}
+        For Each strUm As String In {strBarcUnmis, strBarcConfez2, strBarcUnmis2}
             If Trim(strUm) = "" OrElse dtt.Select("tb_codumis = '" & strUm.Replace("'", "''") & "'").Length > 0 Then Continue For
             dtt.Rows.Add(strUm, NTSCStr(LeggiValore("SELECT tb_desumis FROM tabumis WHERE codditt = @p0 AND tb_codumis = @p1", oApp.Ditta, strUm)))
         Next

@@ -54,7 +54,7 @@ Partial Public Class FRMMGBARC
         oCleArmd.strBarcCodart = oCallParams.strPar2
         oCleArmd.strBarcUnmis = oCallParams.strPar3
         oCleArmd.strBarcConfez2 = oCallParams.strPar4
-        oCleArmd.strBarcunmis2 = oCallParams.strPar5
+        oCleArmd.strBarcUnmis2 = oCallParams.strPar5
         oCleArmd.dBarcQtacon2 = oCallParams.dPar1
         oCleArmd.dBarcConver = oCallParams.dPar2
         oCleArmd.bBarcGesfasi = oCallParams.bPar1
