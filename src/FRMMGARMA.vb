@@ -375,18 +375,18 @@ Partial Public Class FRMMGARMA
     End Sub
 
     Public Overridable Sub tlbZoom_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbZoom.ItemClick
-        Dim x As Control, oPatb As CLE__PATB
+        Dim cCtrl As Control, oPatb As CLE__PATB
         Try
-            x = NTSFindControlForZoom()
-            If x Is Nothing Then
+            cCtrl = NTSFindControlForZoom()
+            If cCtrl Is Nothing Then
                 Exit Sub
             End If
 
             oPatb = New CLE__PATB
             ' This matches any control whose type name contains "NTSGrid"; all other controls use
             ' the standard zoom.
-            If x.GetType.ToString.IndexOf("NTSGrid") > -1 Then
-                SetFastZoom(NTSCStr(CType(CType(x, NTSGrid).DefaultView, NTSGridView).EditingValue), oPatb)
+            If cCtrl.GetType.ToString.IndexOf("NTSGrid") > -1 Then
+                SetFastZoom(NTSCStr(CType(CType(cCtrl, NTSGrid).DefaultView, NTSGridView).EditingValue), oPatb)
 
                 If grArma.Focused = True And grvArma.FocusedColumn.Name.ToLower = "am_fase" Then
                     If grvArma.NTSGetCurrentDataRow Is Nothing Then
@@ -399,7 +399,7 @@ Partial Public Class FRMMGARMA
                         Exit Sub
                     End If
 
-                    SetFastZoom(NTSCStr(CType(CType(x, NTSGrid).DefaultView, NTSGridView).EditingValue), oPatb)
+                    SetFastZoom(NTSCStr(CType(CType(cCtrl, NTSGrid).DefaultView, NTSGridView).EditingValue), oPatb)
                     ' The row's article code is passed to the phase zoom in strTipo.
                     oPatb.strTipo = NTSCStr(grvArma.NTSGetCurrentDataRow.Item("am_codart"))
                     NTSZOOM.strIn = NTSCStr(grvArma.EditingValue)

@@ -168,7 +168,7 @@ Partial Public Class FRMMGHLAT
     End Sub
 
     Public Overridable Sub FRMMGHLAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim dblI As Decimal
+        Dim dTot As Decimal
 
         Try
             InitControls()
@@ -224,14 +224,14 @@ Partial Public Class FRMMGHLAT
             ' The totals are computed once from the bound texts, for example 10 executive plus 5
             ' open gives 15. These fields are not bound, so they are never saved and are not
             ' recomputed later.
-            dblI = NTSCDec(edXx_impeg.Text) + NTSCDec(edXx_impegap.Text)
-            edXx_impegtot.Text = dblI.ToString
-            dblI = NTSCDec(edXx_vimpeg.Text) + NTSCDec(edXx_vimpegap.Text)
-            edXx_vimpegtot.Text = dblI.ToString
-            dblI = NTSCDec(edXx_ordin.Text) + NTSCDec(edXx_ordinap.Text)
-            edXx_ordintot.Text = dblI.ToString
-            dblI = NTSCDec(edXx_vordin.Text) + NTSCDec(edXx_vordinap.Text)
-            edXx_vordintot.Text = dblI.ToString
+            dTot = NTSCDec(edXx_impeg.Text) + NTSCDec(edXx_impegap.Text)
+            edXx_impegtot.Text = dTot.ToString
+            dTot = NTSCDec(edXx_vimpeg.Text) + NTSCDec(edXx_vimpegap.Text)
+            edXx_vimpegtot.Text = dTot.ToString
+            dTot = NTSCDec(edXx_ordin.Text) + NTSCDec(edXx_ordinap.Text)
+            edXx_ordintot.Text = dTot.ToString
+            dTot = NTSCDec(edXx_vordin.Text) + NTSCDec(edXx_vordinap.Text)
+            edXx_vordintot.Text = dTot.ToString
 
             GctlSetRoules()
 
